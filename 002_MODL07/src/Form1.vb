@@ -1,0 +1,143 @@
+Public Class Form1
+
+    Dim AZUM As Long
+    Dim CHUAN As Long
+
+    'CARREGA SEU ARQUIVO COM OS NOMES DOS SERVIDORES COM PROCESSOS CRIADOS
+    Private Sub LER_SERVES()
+        On Error GoTo 10
+        LISTAR_SERV_CLONER.Items.Clear()
+        If System.IO.File.Exists("MODLE_04.DLL") Then
+            Dim Vaz As Long
+            Dim Vaz_Nome As String
+            Dim arquivoTXT As New System.IO.FileStream("MODLE_04.DLL", IO.FileMode.Open)
+            Dim LerArquivoTxt As IO.StreamReader = New System.IO.StreamReader(arquivoTXT)
+            Vaz = 1
+            Do
+                Vaz_Nome = ""
+                Vaz_Nome = UCase(LerArquivoTxt.ReadLine)
+                If Vaz_Nome <> "" And Vaz_Nome <> " " And Vaz_Nome <> "  " Then
+                    LISTAR_SERV_CLONER.Items.Add(Vaz_Nome)
+                End If
+                Vaz_Nome = ""
+                Vaz = Vaz + 1
+            Loop While Vaz <= 100
+            LerArquivoTxt.Close()
+        End If
+10:
+    End Sub
+
+    'CARREGA O TOKEN QUE SERA COMPRADO
+    Private Sub LER_SYMBOL()
+        On Error GoTo 10
+        MOEDA_CORRENT.Text = ""
+        If System.IO.File.Exists("MODLE_05.DLL") Then
+            Dim arquivoTXT As New System.IO.FileStream("MODLE_05.DLL", IO.FileMode.Open)
+            Dim LerArquivoTxt As IO.StreamReader = New System.IO.StreamReader(arquivoTXT)
+            Dim value As String
+            value = ""
+            value = UCase(LerArquivoTxt.ReadLine)
+            If value <> "" And value <> " " And value <> "  " Then
+                MOEDA_CORRENT.Text = value
+            End If
+            value = ""
+            LerArquivoTxt.Close()
+        End If
+10:
+    End Sub
+
+    'CARREGA A MODIFICADA
+    Private Sub LER_RETRAIR()
+        On Error GoTo 10
+        Valor_comp_up.Text = ""
+        If System.IO.File.Exists(MOEDA_CORRENT.Text & ".MODLE_11D") Then
+            Dim arquivoTXT As New System.IO.FileStream(MOEDA_CORRENT.Text & ".MODLE_11D", IO.FileMode.Open)
+            Dim LerArquivoTxt As IO.StreamReader = New System.IO.StreamReader(arquivoTXT)
+            Dim value As String
+            value = ""
+            value = UCase(LerArquivoTxt.ReadLine)
+            If value <> "" And value <> " " And value <> "  " Then
+                Valor_comp_up.Text = value
+            End If
+            value = ""
+            LerArquivoTxt.Close()
+        End If
+10:
+    End Sub
+
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        On Error GoTo 10
+        LER_SERVES()
+        LER_SYMBOL()
+        ' Must follow LER_SYMBOL, which sets the symbol this file name uses.
+        LER_RETRAIR()
+        AZUM = 0
+        CHUAN = 0
+        ' Any missing input ends the process before Timer1 starts, so nothing is written.
+        If LISTAR_SERV_CLONER.Items.Count = 0 Then End
+        If MOEDA_CORRENT.Text = "" Then End
+        If Valor_comp_up.Text = "" Then End
+        Timer1.Enabled = True
+10:
+    End Sub
+
+Private Sub SALVA2()
+        On Error GoTo 10
+        Dim Cont As Long
+        Dim Arquivo1 As System.IO.FileStream
+        Dim Escrever1 As IO.StreamWriter
+        Dim Ext1 As Long
+        Dim Fazer As Long
+        For Ext1 = 0 To LISTAR_SERV_CLONER.Items.Count - 1 Step 1
+            Fazer = 0
+            ' Server, symbol and extension join with no separator, e.g. "SRV1" and "BTC" give
+            ' "SRV1BTC.MODLE_11D"; an existing file is overwritten.
+            Arquivo1 = New System.IO.FileStream(LISTAR_SERV_CLONER.Items.Item(Ext1) & MOEDA_CORRENT.Text & ".MODLE_11D", IO.FileMode.Create)
+            Escrever1 = New System.IO.StreamWriter(Arquivo1)
+            Escrever1.WriteLine(Valor_comp_up.Text)
+            Escrever1.Close()
+        Next
+        CHUAN = CHUAN + 1
+10:
+    End Sub
+
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        On Error GoTo 10
+        AZUM = AZUM + 1
+        If AZUM = 1 Then
+            Call SALVA2()
+        End If
+        ' At 500 ms, tick 1 writes the files and tick 3 ends the process, about 1.5 seconds in.
+        If AZUM > 2 Then
+            End
+        End If
+        GoTo 20
+10:     End
+20:
+    End Sub
+
+    ''' <summary>
+    ''' Ends the process once SALVA2 has written every file; CHUAN rises only when the loop finishes
+    ''' without error.
+    ''' </summary>
+    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
+        On Error GoTo 10
+        If CHUAN >= 1 Then
+            End
+        End If
+        Exit Sub
+10:     End
+    End Sub
+
+    ''' <summary>
+    ''' Fires once after 4 seconds and always ends the process, capping its life if the writes fail.
+    ''' </summary>
+    Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer3.Tick
+        On Error GoTo 10
+        End
+        Exit Sub
+10:     End
+    End Sub
+
+
+End Class
