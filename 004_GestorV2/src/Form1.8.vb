@@ -130,6 +130,64 @@ Partial Public Class Form1
             reader.Close()
         End If
 10:    End Sub
+    Private Sub SALVAR_TUDO()
+        ' Each value goes to the file and line that Ler_tudo reads it back from.
+        On Error GoTo 10
+        Dim FSALV As FileStream
+        Dim writer As StreamWriter
+        FSALV = New FileStream("MODLE_11.DLL", FileMode.Create)
+        writer = New StreamWriter(FSALV)
+        writer.WriteLine(STOPLOSS.Text)
+        writer.Close()
+        FSALV = New FileStream("MODLE_12.DLL", FileMode.Create)
+        writer = New StreamWriter(FSALV)
+        writer.WriteLine(lotss.Text)
+        writer.Close()
+        FSALV = New FileStream("MODLE_10.DLL", FileMode.Create)
+        writer = New StreamWriter(FSALV)
+        writer.WriteLine(MT4_ENDE.Text)
+        writer.Close()
+        FSALV = New FileStream("MODLE_09.DLL", FileMode.Create)
+        writer = New StreamWriter(FSALV)
+        writer.WriteLine(linguagem.Text)
+        writer.Close()
+        FSALV = New FileStream("MODLE_08.DLL", FileMode.Create)
+        writer = New StreamWriter(FSALV)
+        writer.WriteLine(cor_tela.Text)
+        writer.Close()
+        FSALV = New FileStream("MODLE_07.DLL", FileMode.Create)
+        writer = New StreamWriter(FSALV)
+        writer.WriteLine(MD_teste.Checked)
+        writer.Close()
+        FSALV = New FileStream("MODLE_06.DLL", FileMode.Create)
+        writer = New StreamWriter(FSALV)
+        writer.WriteLine(velocit.Value)
+        writer.Close()
+        FSALV = New FileStream(MOEDA_CORRENT.Text + ".MODLE_11D", FileMode.Create)
+        writer = New StreamWriter(FSALV)
+        writer.WriteLine(Spready_max.Text)
+        writer.Close()
+        FSALV = New FileStream("MODLE_05.DLL", FileMode.Create)
+        writer = New StreamWriter(FSALV)
+        writer.WriteLine(MOEDA_CORRENT.Text)
+        writer.Close()
+        FSALV = New FileStream("MODLE_16.DLL", FileMode.Create)
+        writer = New StreamWriter(FSALV)
+        writer.WriteLine(acompanahr_simb.Checked)
+        writer.Close()
+        FSALV = New FileStream("MODLE_17.DLL", FileMode.Create)
+        writer = New StreamWriter(FSALV)
+        writer.WriteLine(auto_index_moed.Text)
+        writer.Close()
+10:    End Sub
+    Private Sub SALVAR_TUDO2()
+        ' Ler_tudo2 reads the risk/reward choice back from this per-symbol file.
+        On Error GoTo 10
+        Dim FSALV As New FileStream(MOEDA_CORRENT.Text + ".MODLE_12D", FileMode.Create)
+        Dim writer As New StreamWriter(FSALV)
+        writer.WriteLine(Risco_Recomp.Text)
+        writer.Close()
+10:    End Sub
     Private Sub capname()
         On Error GoTo 10
         ASTY2 = My.Application.Info.Trademark

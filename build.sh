@@ -1,0 +1,20 @@
+#!/usr/bin/env bash
+# Installs what a fresh Debian machine lacks, builds every part and lays out run/: GestorV2 beside
+# the helpers it starts by file name (MODL_0N.EXE, with their run bits).
+set -euo pipefail
+cd "$(dirname "$0")"
+need=()
+for p in mono-complete xvfb xauth openbox; do dpkg -s "$p" >/dev/null 2>&1 || need+=("$p"); done
+if [ ${#need[@]} -gt 0 ]; then
+  sudo=""; [ "$(id -u)" = 0 ] || sudo=sudo
+  $sudo apt-get update -qq
+  DEBIAN_FRONTEND=noninteractive $sudo apt-get install -y -qq "${need[@]}" >/dev/null
+fi
+dotnet build Panel.slnx -nologo -v q -clp:NoSummary
+mkdir -p run
+cp 004_GestorV2/src/bin/Debug/net48/* run/
+cp 006_MODL01/src/bin/Debug/net48/MODL01.exe run/MODL_01.EXE
+cp 003_ENVIERCLONES/src/bin/Debug/net48/ENVIERCLONES.exe run/MODL_02.EXE
+cp 005_MODL03/src/bin/Debug/net48/MODL03.exe run/MODL_03.EXE
+cp 002_MODL07/src/bin/Debug/net48/MODL07.exe run/MODL_07.EXE
+chmod +x run/*.EXE
