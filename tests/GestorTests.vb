@@ -240,7 +240,15 @@ Public Class GestorTests
         Assert.Equal({"Botão descer Stop -50"}, File.ReadAllLines(term.Live("EURUSD.MODLE_10D")))
         Assert.Equal("3", panel("sub_som_stplc"))
         Assert.Equal("5", panel("sub_som_stplv"))
+        Assert.True(panel.Ctl(Of Button)("COMPRAR_SOB_STOP").Enabled)
         Assert.Contains("MODL_03.EXE", Started(work, 1))
+
+        panel("Buscar_lucro_comp") = "Buscar Lucro"
+        panel("Buscar_lucro_vend") = "Buscar Lucro"
+        panel.Tick(11)
+        Assert.Equal({"", ""}, {panel("sub_som_stplc"), panel("sub_som_stplv")})
+        Assert.False(panel.Ctl(Of Button)("COMPRAR_SOB_STOP").Enabled)
+        Assert.False(panel.Ctl(Of Button)("VENDER_SOB_STOP").Enabled)
     End Sub
 
     <Fact>

@@ -1520,8 +1520,8 @@ Partial Public Class Form1
         If zoower = 9 Then
             If UCase(Buscar_lucro_vend.Text) = UCase("Posições Fixas") Or UCase(Buscar_lucro_vend.Text) = UCase("Buscar Lucro") Or UCase(Buscar_lucro_vend.Text) = "" Then sub_som_stplv.Text = ""
             If UCase(Buscar_lucro_vend.Text) = UCase("Fixed Positions") Or UCase(Buscar_lucro_vend.Text) = UCase("Search Profit") Or UCase(Buscar_lucro_vend.Text) = " " Then sub_som_stplv.Text = ""
-            If UCase(Buscar_lucro_comp.Text) = UCase("Posições Fixas") Or UCase(Buscar_lucro_comp.Text) = "Buscar Lucro" Or UCase(Buscar_lucro_comp.Text) = "" Then sub_som_stplc.Text = ""
-            If UCase(Buscar_lucro_comp.Text) = UCase("Fixed Positions") Or UCase(Buscar_lucro_comp.Text) = "Search Profit" Or UCase(Buscar_lucro_comp.Text) = " " Then sub_som_stplc.Text = ""
+            If UCase(Buscar_lucro_comp.Text) = UCase("Posições Fixas") Or UCase(Buscar_lucro_comp.Text) = UCase("Buscar Lucro") Or UCase(Buscar_lucro_comp.Text) = "" Then sub_som_stplc.Text = ""
+            If UCase(Buscar_lucro_comp.Text) = UCase("Fixed Positions") Or UCase(Buscar_lucro_comp.Text) = UCase("Search Profit") Or UCase(Buscar_lucro_comp.Text) = " " Then sub_som_stplc.Text = ""
             If UCase(Buscar_lucro_comp.Text) = UCase("Button up Stop +10") Then sub_som_stplc.Text = "1"
             If UCase(Buscar_lucro_comp.Text) = UCase("Button up Stop +20") Then sub_som_stplc.Text = "2"
             If UCase(Buscar_lucro_comp.Text) = UCase("Button up Stop +30") Then sub_som_stplc.Text = "3"
@@ -1570,8 +1570,8 @@ Partial Public Class Form1
         If UCase(Buscar_lucro_vend.Text) = UCase("Posições Fixas") Or UCase(Buscar_lucro_vend.Text) = UCase("Buscar Lucro") Or UCase(Buscar_lucro_vend.Text) = UCase("Fixed Positions") Or _
          UCase(Buscar_lucro_vend.Text) = UCase("Search Profit") Then VENDER_SOB_STOP.Enabled = False Else If FECH_VENDA.Enabled = True Then VENDER_SOB_STOP.Enabled = True
 
-        If UCase(Buscar_lucro_comp.Text) = UCase("Posições Fixas") Or UCase(Buscar_lucro_comp.Text) = "Buscar Lucro" Or _
-         UCase(Buscar_lucro_comp.Text) = UCase("Fixed Positions") Or UCase(Buscar_lucro_comp.Text) = "Search Profit" Or UCase(Buscar_lucro_comp.Text) = " " Then COMPRAR_SOB_STOP.Enabled = False Else If FECH_COMPRA.Enabled = True Then COMPRAR_SOB_STOP.Enabled = True
+        If UCase(Buscar_lucro_comp.Text) = UCase("Posições Fixas") Or UCase(Buscar_lucro_comp.Text) = UCase("Buscar Lucro") Or _
+         UCase(Buscar_lucro_comp.Text) = UCase("Fixed Positions") Or UCase(Buscar_lucro_comp.Text) = UCase("Search Profit") Or UCase(Buscar_lucro_comp.Text) = " " Then COMPRAR_SOB_STOP.Enabled = False Else If FECH_COMPRA.Enabled = True Then COMPRAR_SOB_STOP.Enabled = True
 
 
         If RSK_REC.Text <> RSK_REC_TYU.Text Then
