@@ -1,6 +1,6 @@
 #!/usr/bin/env bash
 # Installs what a fresh Debian machine lacks, builds every part and lays out run/: GestorV2 beside
-# the helpers it starts by file name (MODL_0N.EXE, with their run bits).
+# the helpers it starts by file name (MODL_0N.EXE, with their run bits) and the terminal stand-in.
 set -euo pipefail
 cd "$(dirname "$0")"
 need=()
@@ -17,4 +17,8 @@ cp 006_MODL01/src/bin/Debug/net48/MODL01.exe run/MODL_01.EXE
 cp 003_ENVIERCLONES/src/bin/Debug/net48/ENVIERCLONES.exe run/MODL_02.EXE
 cp 005_MODL03/src/bin/Debug/net48/MODL03.exe run/MODL_03.EXE
 cp 002_MODL07/src/bin/Debug/net48/MODL07.exe run/MODL_07.EXE
+cp stubs/Notifier/bin/Debug/net48/Notifier.exe run/MODL_04.EXE
+cp stubs/StopCopier/bin/Debug/net48/StopCopier.exe run/MODL_05.EXE
+cp stubs/StopCopier/bin/Debug/net48/StopCopier.exe run/MODL_06.EXE
+cp stubs/Terminal/bin/Debug/net48/Terminal.exe run/TerminalStandIn.exe
 chmod +x run/*.EXE

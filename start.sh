@@ -1,11 +1,17 @@
 #!/usr/bin/env bash
-# Builds (build.sh) and starts GestorV2 in run/ the way it runs here: Brazilian number format,
-# backslash paths mapped by Mono, and a virtual display with a window manager when none is set.
+# Builds (build.sh), starts the terminal stand-in for TERMINAL/ beside run/ (saved as the panel's
+# terminal address when none is saved yet), then GestorV2 in run/ the way it runs here: Brazilian
+# number format, backslash paths mapped by Mono, and a virtual display with a window manager when
+# none is set. The stand-in stops when the panel ends.
 set -euo pipefail
 cd "$(dirname "$0")"
 ./build.sh
 export LANG=pt_BR.UTF-8 MONO_IOMAP=all
 cd run
+[ -f MODLE_10.DLL ] || printf '..\\TERMINAL\\\n' > MODLE_10.DLL
+mono TerminalStandIn.exe ../TERMINAL &
+terminal=$!
+trap 'kill $terminal 2>/dev/null' EXIT
 if [ -n "${DISPLAY:-}" ]; then
   mono GestorV2.exe
 else
