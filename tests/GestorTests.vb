@@ -181,6 +181,7 @@ Public Class GestorTests
         Assert.Equal({"Sistema desconectado!..."}, panel.Invoke("BT_COMPRAR_Click"))
         Assert.Equal({"Sistema desconectado!..."}, panel.Invoke("BT_VENDER_Click"))
         Assert.Empty(Directory.GetFiles(term.Live("")))
+        Assert.DoesNotContain({"07D", "08D"}, Function(order) File.Exists(Path.Combine(work, "EURUSD.MODLE_" & order)))
     End Sub
 
     <Fact>

@@ -61,6 +61,15 @@ Public Class HelperTests
     End Sub
 
     <Fact>
+    Public Sub MODL_02_keeps_a_partly_written_instruction()
+        ListTerminals("A")
+        WriteLines(work, "MODLE_03.DLL", "EURUSD", "20")
+        RunHelper("MODL_02.EXE", work)
+        Assert.Empty(Directory.GetFiles(Path.Combine(work, "A")))
+        Assert.Equal({"EURUSD", "20"}, Read("MODLE_03.DLL"))
+    End Sub
+
+    <Fact>
     Public Sub MODL_02_copies_a_sell_and_both_closes()
         ListTerminals("A")
         WriteLines(work, "MODLE_02.DLL", "EURUSD", "30", "0.02", "2")
