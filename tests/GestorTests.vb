@@ -30,6 +30,12 @@ Public Class GestorTests
         Return panel
     End Function
 
+    ''' <summary>Lists one secondary terminal folder, SEC\, in MODLE_04.DLL.</summary>
+    Private Sub ListSecondaryTerminal()
+        Directory.CreateDirectory(Path.Combine(work, "SEC"))
+        WriteLines(work, "MODLE_04.DLL", "SEC\")
+    End Sub
+
     Private Function WorkFile(name As String) As String()
         Return File.ReadAllLines(Path.Combine(work, name))
     End Function
@@ -146,8 +152,7 @@ Public Class GestorTests
         File.Delete(term.Live("EURUSD.MODLE_07D"))
         File.Delete(Path.Combine(work, "started.log"))
         File.Delete(Path.Combine(work, "MODL_04.CFG"))
-        WriteLines(work, "SEC/x", "")
-        WriteLines(work, "MODLE_04.DLL", "SEC\")
+        ListSecondaryTerminal()
         panel.Invoke("Ler_tudo3")
         panel.Checked("ativ_cloner") = True
         panel.Checked("MD_teste") = True
@@ -187,8 +192,7 @@ Public Class GestorTests
     <Fact>
     Public Sub Sell_writes_the_order_once_the_notice_and_the_clone_instruction()
         PlaceHelpers(work, "MODL_02.EXE", "MODL_03.EXE", "MODL_04.EXE")
-        WriteLines(work, "SEC/x", "")
-        WriteLines(work, "MODLE_04.DLL", "SEC\")
+        ListSecondaryTerminal()
         Connected()
         panel.Checked("ativ_cloner") = True
         panel.Invoke("BT_VENDER_Click")
@@ -210,8 +214,7 @@ Public Class GestorTests
     <Fact>
     Public Sub Close_buy_and_close_sell_signal_the_terminal_the_notice_and_the_clones()
         PlaceHelpers(work, "MODL_02.EXE", "MODL_04.EXE")
-        WriteLines(work, "SEC/x", "")
-        WriteLines(work, "MODLE_04.DLL", "SEC\")
+        ListSecondaryTerminal()
         Connected("2.5", "1")
         panel.Checked("ativ_cloner") = True
         panel.Invoke("FECH_COMPRA_Click")
@@ -228,8 +231,7 @@ Public Class GestorTests
     <Fact>
     Public Sub Profit_mode_is_written_per_side_and_sets_the_stop_step()
         PlaceHelpers(work, "MODL_03.EXE")
-        WriteLines(work, "SEC/x", "")
-        WriteLines(work, "MODLE_04.DLL", "SEC\")
+        ListSecondaryTerminal()
         Connected("2.5", "1")
         panel.Checked("ativ_cloner") = True
         panel("Buscar_lucro_comp") = "Botão subir Stop +30"
@@ -255,8 +257,7 @@ Public Class GestorTests
     <Fact>
     Public Sub Move_stop_writes_the_step_and_starts_the_copiers()
         PlaceHelpers(work, "MODL_05.EXE", "MODL_06.EXE")
-        WriteLines(work, "SEC/x", "")
-        WriteLines(work, "MODLE_04.DLL", "SEC\")
+        ListSecondaryTerminal()
         Connected("2.5", "1")
         panel.Checked("ativ_cloner") = True
         panel("sub_som_stplc") = "3"
@@ -278,8 +279,7 @@ Public Class GestorTests
     <Fact>
     Public Sub Maximum_spread_is_sent_and_a_lower_one_turns_the_buttons_pink()
         PlaceHelpers(work, "MODL_07.EXE")
-        WriteLines(work, "SEC/x", "")
-        WriteLines(work, "MODLE_04.DLL", "SEC\")
+        ListSecondaryTerminal()
         Connected()
         panel.Checked("ativ_cloner") = True
         panel("Spready_max") = "0,30"

@@ -131,63 +131,33 @@ Partial Public Class Form1
         End If
 10:    End Sub
     Private Sub SALVAR_TUDO()
-        ' Each value goes to the file and line that Ler_tudo reads it back from.
+        ' Each value goes to the file and line that Ler_tudo reads it back from. A failed write
+        ' skips the files after it.
         On Error GoTo 10
-        Dim FSALV As FileStream
-        Dim writer As StreamWriter
-        FSALV = New FileStream("MODLE_11.DLL", FileMode.Create)
-        writer = New StreamWriter(FSALV)
-        writer.WriteLine(STOPLOSS.Text)
-        writer.Close()
-        FSALV = New FileStream("MODLE_12.DLL", FileMode.Create)
-        writer = New StreamWriter(FSALV)
-        writer.WriteLine(lotss.Text)
-        writer.Close()
-        FSALV = New FileStream("MODLE_10.DLL", FileMode.Create)
-        writer = New StreamWriter(FSALV)
-        writer.WriteLine(MT4_ENDE.Text)
-        writer.Close()
-        FSALV = New FileStream("MODLE_09.DLL", FileMode.Create)
-        writer = New StreamWriter(FSALV)
-        writer.WriteLine(linguagem.Text)
-        writer.Close()
-        FSALV = New FileStream("MODLE_08.DLL", FileMode.Create)
-        writer = New StreamWriter(FSALV)
-        writer.WriteLine(cor_tela.Text)
-        writer.Close()
-        FSALV = New FileStream("MODLE_07.DLL", FileMode.Create)
-        writer = New StreamWriter(FSALV)
-        writer.WriteLine(MD_teste.Checked)
-        writer.Close()
-        FSALV = New FileStream("MODLE_06.DLL", FileMode.Create)
-        writer = New StreamWriter(FSALV)
-        writer.WriteLine(velocit.Value)
-        writer.Close()
-        FSALV = New FileStream(MOEDA_CORRENT.Text + ".MODLE_11D", FileMode.Create)
-        writer = New StreamWriter(FSALV)
-        writer.WriteLine(Spready_max.Text)
-        writer.Close()
-        FSALV = New FileStream("MODLE_05.DLL", FileMode.Create)
-        writer = New StreamWriter(FSALV)
-        writer.WriteLine(MOEDA_CORRENT.Text)
-        writer.Close()
-        FSALV = New FileStream("MODLE_16.DLL", FileMode.Create)
-        writer = New StreamWriter(FSALV)
-        writer.WriteLine(acompanahr_simb.Checked)
-        writer.Close()
-        FSALV = New FileStream("MODLE_17.DLL", FileMode.Create)
-        writer = New StreamWriter(FSALV)
-        writer.WriteLine(auto_index_moed.Text)
-        writer.Close()
+        GRAVAR_LINHA("MODLE_11.DLL", STOPLOSS.Text)
+        GRAVAR_LINHA("MODLE_12.DLL", lotss.Text)
+        GRAVAR_LINHA("MODLE_10.DLL", MT4_ENDE.Text)
+        GRAVAR_LINHA("MODLE_09.DLL", linguagem.Text)
+        GRAVAR_LINHA("MODLE_08.DLL", cor_tela.Text)
+        GRAVAR_LINHA("MODLE_07.DLL", MD_teste.Checked)
+        GRAVAR_LINHA("MODLE_06.DLL", velocit.Value)
+        GRAVAR_LINHA(MOEDA_CORRENT.Text + ".MODLE_11D", Spready_max.Text)
+        GRAVAR_LINHA("MODLE_05.DLL", MOEDA_CORRENT.Text)
+        GRAVAR_LINHA("MODLE_16.DLL", acompanahr_simb.Checked)
+        GRAVAR_LINHA("MODLE_17.DLL", auto_index_moed.Text)
 10:    End Sub
     Private Sub SALVAR_TUDO2()
         ' Ler_tudo2 reads the risk/reward choice back from this per-symbol file.
         On Error GoTo 10
-        Dim FSALV As New FileStream(MOEDA_CORRENT.Text + ".MODLE_12D", FileMode.Create)
-        Dim writer As New StreamWriter(FSALV)
-        writer.WriteLine(Risco_Recomp.Text)
-        writer.Close()
+        GRAVAR_LINHA(MOEDA_CORRENT.Text + ".MODLE_12D", Risco_Recomp.Text)
 10:    End Sub
+    Private Sub GRAVAR_LINHA(ByVal arquivo As String, ByVal valor As String)
+        ' FileMode.Create replaces the file with this one line.
+        Dim FSALV As New FileStream(arquivo, FileMode.Create)
+        Dim writer As New StreamWriter(FSALV)
+        writer.WriteLine(valor)
+        writer.Close()
+    End Sub
     Private Sub capname()
         On Error GoTo 10
         ASTY2 = My.Application.Info.Trademark
