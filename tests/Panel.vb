@@ -49,14 +49,9 @@ Public Class PanelDriver
         End Set
     End Property
 
-    Public Property Field(name As String) As Object
-        Get
-            Return GetType(Gestor_V2.Form1).GetField(name, Members).GetValue(Form)
-        End Get
-        Set(value As Object)
-            GetType(Gestor_V2.Form1).GetField(name, Members).SetValue(Form, value)
-        End Set
-    End Property
+    Public Function Field(name As String) As Object
+        Return GetType(Gestor_V2.Form1).GetField(name, Members).GetValue(Form)
+    End Function
 
     ''' <summary>
     ''' Calls a handler (sender Nothing, given or empty arguments) or a Sub without parameters,
