@@ -1,3 +1,5 @@
+' Every program's start (compiled into each MyType WindowsForms project by Directory.Build.props):
+' the application framework opens Form1 of the project's own root namespace.
 Option Strict On
 Option Explicit On
 
@@ -17,7 +19,7 @@ Namespace My
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = Global.MODL_01.Form1
+            Me.MainForm = Form1
         End Sub
     End Class
 End Namespace
