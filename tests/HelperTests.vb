@@ -70,6 +70,23 @@ Public Class HelperTests
     End Sub
 
     <Fact>
+    Public Sub MODL_02_goes_on_past_an_instruction_whose_numbers_do_not_read()
+        ListTerminals("A")
+        For Each buy In {({"EURUSD", "abc", "0.01", "3"}), ({"EURUSD", "20", "0.01", "abc"}), ({"EURUSD", "0", "0.01"})}
+            WriteLines(work, "MODLE_03.DLL", buy)
+            WriteLines(work, "MODLE_02.DLL", "EURUSD", "30", "0.02", "2")
+            RunHelper("MODL_02.EXE", work)
+            Assert.Equal({"EURUSD.MODLE_08D"}, Directory.GetFiles(Path.Combine(work, "A")).Select(AddressOf Path.GetFileName))
+            File.Delete(Path.Combine(work, "A", "EURUSD.MODLE_08D"))
+        Next
+        WriteLines(work, "MODLE_02.DLL", "EURUSD", "abc", "0.02", "2")
+        WriteLines(work, "MODLE_01.DLL", "EURUSD")
+        RunHelper("MODL_02.EXE", work)
+        Assert.Equal({"EURUSD.MODLE_13D"}, Directory.GetFiles(Path.Combine(work, "A")).Select(AddressOf Path.GetFileName))
+        Assert.Empty(Directory.GetFiles(work, "MODLE_0[12].DLL"))
+    End Sub
+
+    <Fact>
     Public Sub MODL_02_copies_a_sell_and_both_closes()
         ListTerminals("A")
         WriteLines(work, "MODLE_02.DLL", "EURUSD", "30", "0.02", "2")

@@ -70,12 +70,11 @@ Public Class Form1
 
         Ler_COMPRAR()
         If MOEDA1.Text <> "" Then
-            ' And does not short-circuit, so each comparison with 0 converts the text to a number;
-            ' an empty or non-numeric stop loss or take profit raises an error, and err_ then ends
-            ' the process before the sell files are processed.
-            If STOPLOSS1.Text <> "" And STOPLOSS1.Text <> 0 And STOPLOSS1.Text <> "0" Then
+            ' A stop loss or take profit that is empty or not a number is compared with 0 only
+            ' after IsNumeric, so it writes no buy file and the sell files are still processed.
+            If IsNumeric(STOPLOSS1.Text) AndAlso STOPLOSS1.Text <> 0 And STOPLOSS1.Text <> "0" Then
                 If LOTS1.Text <> "" Then
-                    If TAKPROFIT1.Text <> "" And TAKPROFIT1.Text <> 0 And TAKPROFIT1.Text <> "0" Then
+                    If IsNumeric(TAKPROFIT1.Text) AndAlso TAKPROFIT1.Text <> 0 And TAKPROFIT1.Text <> "0" Then
                         For i1 As Long = 0 To Me.LISTA_SERVERS.Items.Count - 1 'O NOME DO SERVIDOT
                             Dim fs As New FileStream(CStr(Me.LISTA_SERVERS.Items(i1) & MOEDA1.Text & ".MODLE_07D"), FileMode.Create)
                             Dim sw As New StreamWriter(fs)
@@ -93,9 +92,9 @@ Public Class Form1
         If MOEDA1.Text <> "" Then
             ' A zero stop loss and zero take profit select the lots-only command file. A numeric
             ' compare also treats "0.0" as zero.
-            If STOPLOSS1.Text = "0" Or STOPLOSS1.Text = 0 Then
+            If STOPLOSS1.Text = "0" OrElse IsNumeric(STOPLOSS1.Text) AndAlso STOPLOSS1.Text = 0 Then
                 If LOTS1.Text <> "" Then
-                    If TAKPROFIT1.Text = "0" Or TAKPROFIT1.Text = 0 Then
+                    If TAKPROFIT1.Text = "0" OrElse IsNumeric(TAKPROFIT1.Text) AndAlso TAKPROFIT1.Text = 0 Then
                         For i1 As Long = 0 To Me.LISTA_SERVERS.Items.Count - 1 'O NOME DO SERVIDOT
 
                             Dim fs As New FileStream(CStr(Me.LISTA_SERVERS.Items(i1) & MOEDA1.Text & ".MODLE_01D"), FileMode.Create)
@@ -112,9 +111,9 @@ Public Class Form1
         ' Sell uses MODLE_02.DLL and writes .MODLE_08D or .MODLE_02D, with the same rules as buy.
         Ler_VENDER()
         If MOEDA2.Text <> "" Then
-            If STOPLOSS2.Text <> "" And STOPLOSS2.Text <> 0 And STOPLOSS2.Text <> "0" Then
+            If IsNumeric(STOPLOSS2.Text) AndAlso STOPLOSS2.Text <> 0 And STOPLOSS2.Text <> "0" Then
                 If LOTS2.Text <> "" Then
-                    If TAKPROFIT2.Text <> "" And TAKPROFIT2.Text <> 0 And TAKPROFIT2.Text <> "0" Then
+                    If IsNumeric(TAKPROFIT2.Text) AndAlso TAKPROFIT2.Text <> 0 And TAKPROFIT2.Text <> "0" Then
                         For i1 As Long = 0 To Me.LISTA_SERVERS.Items.Count - 1 'O NOME DO SERVIDOT
                             Dim fs As New FileStream(CStr(Me.LISTA_SERVERS.Items(i1) & MOEDA2.Text & ".MODLE_08D"), FileMode.Create)
                             Dim sw As New StreamWriter(fs)
@@ -129,9 +128,9 @@ Public Class Form1
         End If
         Ler_VENDER()
         If MOEDA2.Text <> "" Then
-            If STOPLOSS2.Text = "0" Or STOPLOSS2.Text = 0 Then
+            If STOPLOSS2.Text = "0" OrElse IsNumeric(STOPLOSS2.Text) AndAlso STOPLOSS2.Text = 0 Then
                 If LOTS2.Text <> "" Then
-                    If TAKPROFIT2.Text = "0" Or TAKPROFIT2.Text = 0 Then
+                    If TAKPROFIT2.Text = "0" OrElse IsNumeric(TAKPROFIT2.Text) AndAlso TAKPROFIT2.Text = 0 Then
                         For i1 As Long = 0 To Me.LISTA_SERVERS.Items.Count - 1 'O NOME DO SERVIDOT
 
                             Dim fs As New FileStream(CStr(Me.LISTA_SERVERS.Items(i1) & MOEDA2.Text & ".MODLE_02D"), FileMode.Create)
