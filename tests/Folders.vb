@@ -30,12 +30,12 @@ Public Module Folders
         File.WriteAllLines(target, lines)
     End Sub
 
-    ''' <summary>Runs run/NAME in the folder and waits for it to end by itself.</summary>
-    Public Sub RunHelper(name As String, folder As String)
+    ''' <summary>Runs run/NAME in the folder, Brazilian unless LANG is given, and waits for it to end by itself.</summary>
+    Public Sub RunHelper(name As String, folder As String, Optional lang As String = "pt_BR.UTF-8")
         Dim info As New ProcessStartInfo("mono", """" & Path.Combine(RunFolder, name) & """")
         info.WorkingDirectory = folder
         info.UseShellExecute = False
-        info.EnvironmentVariables("LANG") = "pt_BR.UTF-8"
+        info.EnvironmentVariables("LANG") = lang
         Using p = Process.Start(info)
             If Not p.WaitForExit(30000) Then
                 p.Kill()

@@ -29,15 +29,18 @@ Public Class HelperTests
         RunHelper("MODL_01.EXE", work)
         Assert.Equal({"3,75"}, Read("MODLE_14.DLL"))
         Assert.Equal({"-1"}, Read("MODLE_15.DLL"))
+        RunHelper("MODL_01.EXE", work, "en_US.UTF-8")
+        Assert.Equal({"3.75"}, Read("MODLE_14.DLL"))
     End Sub
 
     <Fact>
-    Public Sub MODL_01_gives_zero_when_a_terminal_file_is_missing()
-        ListTerminals("A", "MISSING")
-        WriteLines(work, "A/EURUSD.MODLE_06D", "1", "2.5", "0", "0")
+    Public Sub MODL_01_leaves_out_a_terminal_whose_file_is_missing_or_short()
+        ListTerminals("A", "MISSING", "SHORT")
+        WriteLines(work, "A/EURUSD.MODLE_06D", "1", "2.5", "1", "-1")
+        WriteLines(work, "SHORT/EURUSD.MODLE_06D", "1", "1.25", "1")
         RunHelper("MODL_01.EXE", work)
-        Assert.Equal({"0"}, Read("MODLE_14.DLL"))
-        Assert.Equal({"0"}, Read("MODLE_15.DLL"))
+        Assert.Equal({"3,75"}, Read("MODLE_14.DLL"))
+        Assert.Equal({"-1"}, Read("MODLE_15.DLL"))
     End Sub
 
     <Fact>

@@ -76,6 +76,8 @@ Public Class Form1
             Dim XPX1 As Long
 
             For XPX1 = 0 To (LISTAR_SERV_CLONER.Items.Count - 1)
+                ' A terminal whose file is missing is left out of both lists and of the sums.
+                If System.IO.File.Exists(LISTAR_SERV_CLONER.Items.Item(XPX1) & MOEDA_CORRENT.Text & ".MODLE_06D") = False Then Continue For
 
                 Dim t As System.IO.FileStream = New System.IO.FileStream(LISTAR_SERV_CLONER.Items.Item(XPX1) & MOEDA_CORRENT.Text & ".MODLE_06D", System.IO.FileMode.Open)
                 Dim sr As System.IO.StreamReader = New System.IO.StreamReader(t)
@@ -85,7 +87,7 @@ Public Class Form1
                 sx_X3 = UCase(sr.ReadLine)
 
 
-                Dim SOMADOR_ORDS_COMP As String = sr.ReadLine
+                Dim SOMADOR_ORDS_COMP As String = sr.ReadLine & ""
                 SOMADOR_ORDS_COMP = SOMADOR_ORDS_COMP.Replace(".", ",")
                 SOMADOR_ORDS_COMP_ESCRAVY.Items.Add(SOMADOR_ORDS_COMP)
 
@@ -93,7 +95,7 @@ Public Class Form1
 
                 sx_X2 = UCase(sr.ReadLine)
 
-                Dim SOMADOR_ORDS_VEND As String = sr.ReadLine
+                Dim SOMADOR_ORDS_VEND As String = sr.ReadLine & ""
                 SOMADOR_ORDS_VEND = SOMADOR_ORDS_VEND.Replace(".", ",")
                 SOMADOR_ORDS_VEND_ESCRAVY.Items.Add(SOMADOR_ORDS_VEND)
 
@@ -105,18 +107,19 @@ Public Class Form1
             ' Second read of the same files, in the same order, so each index points to the same
             ' account in both list pairs.
             For XPX1 = 0 To (LISTAR_SERV_CLONER.Items.Count - 1)
+                If System.IO.File.Exists(LISTAR_SERV_CLONER.Items.Item(XPX1) & MOEDA_CORRENT.Text & ".MODLE_06D") = False Then Continue For
 
                 Dim t As System.IO.FileStream = New System.IO.FileStream(LISTAR_SERV_CLONER.Items.Item(XPX1) & MOEDA_CORRENT.Text & ".MODLE_06D", System.IO.FileMode.Open)
                 Dim sr As System.IO.StreamReader = New System.IO.StreamReader(t)
                 Dim sx_X3_X As String = ""
                 sx_X3_X = UCase(sr.ReadLine)
                 Dim SOMADOR_ORDS_COMP_X As String = ""
-                SOMADOR_ORDS_COMP_X = sr.ReadLine
+                SOMADOR_ORDS_COMP_X = sr.ReadLine & ""
                 SOMADOR_ORDS_COMP_X = SOMADOR_ORDS_COMP_X.Replace(".", ",")
                 SOMADOR_ORDS_COMP_ESCRAVY_X.Items.Add(SOMADOR_ORDS_COMP_X)
                 Dim sx_X2_X As String = ""
                 sx_X2_X = UCase(sr.ReadLine)
-                Dim SOMADOR_ORDS_VENDS_X As String = sr.ReadLine
+                Dim SOMADOR_ORDS_VENDS_X As String = sr.ReadLine & ""
                 SOMADOR_ORDS_VENDS_X = SOMADOR_ORDS_VENDS_X.Replace(".", ",")
                 SOMADOR_ORDS_VEND_ESCRAVY_X.Items.Add(SOMADOR_ORDS_VENDS_X)
                 sr.Close()
@@ -131,11 +134,12 @@ Public Class Form1
             VALOR_COMP_LAN.Text = "0"
 
             For XPX2 = 0 To SOMADOR_ORDS_COMP_ESCRAVY.Items.Count - 1
-                ' An account counts only if both reads agree. A file rewritten between the passes
-                ' is left out of the sum.
-                If SOMADOR_ORDS_COMP_ESCRAVY.Items(XPX2) = SOMADOR_ORDS_COMP_ESCRAVY_X.Items(XPX2) Then
+                ' An account counts only if both reads agree. A file rewritten between the passes,
+                ' or one too short to hold the value, is left out of the sum.
+                If SOMADOR_ORDS_COMP_ESCRAVY.Items(XPX2) = SOMADOR_ORDS_COMP_ESCRAVY_X.Items(XPX2) And SOMADOR_ORDS_COMP_ESCRAVY.Items(XPX2) <> "" Then
                     Dim COMPRAD_ESCRAV As String = SOMADOR_ORDS_COMP_ESCRAVY.Items(XPX2)
-                    Dim COMPRAD_ESCRAV_FINAL As Double = Convert.ToDouble(COMPRAD_ESCRAV)
+                    ' Read with a decimal comma, whatever the machine's culture.
+                    Dim COMPRAD_ESCRAV_FINAL As Double = Convert.ToDouble(COMPRAD_ESCRAV, New System.Globalization.CultureInfo("pt-BR"))
                     ' String plus Double adds as numbers, then is stored back as text: "0" + 2,5
                     ' gives "2,5", then + 1 gives "3,5".
                     VALOR_COMP_LAN.Text = VALOR_COMP_LAN.Text + COMPRAD_ESCRAV_FINAL
@@ -146,9 +150,9 @@ Public Class Form1
             VALOR_VEND_LAN.Text = "0"
 
             For XPX3 = 0 To SOMADOR_ORDS_VEND_ESCRAVY.Items.Count - 1
-                If SOMADOR_ORDS_VEND_ESCRAVY.Items(XPX3) = SOMADOR_ORDS_VEND_ESCRAVY_X.Items(XPX3) Then
+                If SOMADOR_ORDS_VEND_ESCRAVY.Items(XPX3) = SOMADOR_ORDS_VEND_ESCRAVY_X.Items(XPX3) And SOMADOR_ORDS_VEND_ESCRAVY.Items(XPX3) <> "" Then
                     Dim VEND_ESCRAV As String = SOMADOR_ORDS_VEND_ESCRAVY.Items(XPX3)
-                    Dim COMPRAD_VEND_FINAL As Double = Convert.ToDouble(VEND_ESCRAV)
+                    Dim COMPRAD_VEND_FINAL As Double = Convert.ToDouble(VEND_ESCRAV, New System.Globalization.CultureInfo("pt-BR"))
                     VALOR_VEND_LAN.Text = VALOR_VEND_LAN.Text + COMPRAD_VEND_FINAL
                 End If
             Next
