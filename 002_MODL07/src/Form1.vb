@@ -82,7 +82,8 @@ Public Class Form1
     End Sub
 
 Private Sub SALVA2()
-        On Error GoTo 10
+        ' A folder whose file cannot be written is passed over and the loop goes on to the next.
+        On Error Resume Next
         Dim Cont As Long
         Dim Arquivo1 As System.IO.FileStream
         Dim Escrever1 As IO.StreamWriter
@@ -117,8 +118,8 @@ Private Sub SALVA2()
     End Sub
 
     ''' <summary>
-    ''' Ends the process once SALVA2 has written every file; CHUAN rises only when the loop finishes
-    ''' without error.
+    ''' Ends the process once SALVA2 has gone through every folder; CHUAN rises when the loop
+    ''' finishes.
     ''' </summary>
     Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
         On Error GoTo 10

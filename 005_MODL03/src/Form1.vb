@@ -10,7 +10,7 @@ Public Class Form1
         LISTAR_SERV_CLONER.Items.Clear()
 
         If File.Exists("MODLE_04.DLL") = True Then
-            Dim ARQUIVO2 As New FileStream("MODLE_04.DLL", FileMode.Open)
+            Dim ARQUIVO2 As New FileStream("MODLE_04.DLL", FileMode.Open, FileAccess.Read)
             Dim LER2 As New StreamReader(ARQUIVO2)
             Dim TEXT2 As String
             Dim TIC2 As Long = 1
@@ -39,7 +39,7 @@ ERRO:
         On Error GoTo ERRO
         MOEDA_CORRENT.Text = ""
         If File.Exists("MODLE_05.DLL") = True Then
-            Dim ARQUIVO2 As New FileStream("MODLE_05.DLL", FileMode.Open)
+            Dim ARQUIVO2 As New FileStream("MODLE_05.DLL", FileMode.Open, FileAccess.Read)
             Dim LER2 As New StreamReader(ARQUIVO2)
             Dim TEXT2 As String = ""
             TEXT2 = UCase(LER2.ReadLine)
@@ -60,7 +60,7 @@ ERRO:
         COMP_PROFIT.Text = ""
 
         If File.Exists(MOEDA_CORRENT.Text & ".MODLE_09D") = True Then
-            Dim ARQUIVO2 As New FileStream(MOEDA_CORRENT.Text & ".MODLE_09D", FileMode.Open)
+            Dim ARQUIVO2 As New FileStream(MOEDA_CORRENT.Text & ".MODLE_09D", FileMode.Open, FileAccess.Read)
             Dim LER2 As New StreamReader(ARQUIVO2)
             Dim TEXT2 As String = ""
             TEXT2 = UCase(LER2.ReadLine)
@@ -82,7 +82,7 @@ ERRO:
         VEND_PROFIT.Text = ""
 
         If File.Exists(MOEDA_CORRENT.Text & ".MODLE_10D") = True Then
-            Dim ARQUIVO2 As New FileStream(MOEDA_CORRENT.Text & ".MODLE_10D", FileMode.Open)
+            Dim ARQUIVO2 As New FileStream(MOEDA_CORRENT.Text & ".MODLE_10D", FileMode.Open, FileAccess.Read)
             Dim LER2 As New StreamReader(ARQUIVO2)
             Dim TEXT2 As String = ""
             TEXT2 = UCase(LER2.ReadLine)
