@@ -125,6 +125,19 @@ Public Class GestorTests
     End Sub
 
     <Fact>
+    Public Sub Live_display_reads_a_balance_or_position_file_again_once_it_is_complete()
+        term.Write("EURUSD.MODLE_15D")
+        Connected()
+        term.Write("EURUSD.MODLE_06D", "1", "2.5")
+        panel.Tick(60)
+        term.Write("EURUSD.MODLE_15D", "1000.00")
+        term.Quote("EURUSD", "1,10020", "1,10000", "20", "2.5", "0")
+        panel.Tick(11)
+        Assert.Equal("Aberto $ 2,5", panel("COMP_STS"))
+        Assert.Contains("0,22%", panel.Form.Text)
+    End Sub
+
+    <Fact>
     Public Sub Risk_calculator_shows_risk_spread_total_and_profit()
         Connected()
         Assert.Equal("$ 2,00", panel("vl_risk"))
@@ -212,6 +225,16 @@ Public Class GestorTests
     End Sub
 
     <Fact>
+    Public Sub Sell_button_comes_back_once_the_sell_side_is_flat()
+        term.Write("EURUSD.MODLE_08D", "20", "0.01", "3")
+        Connected("2.5", "-1")
+        Assert.False(panel.Ctl(Of Button)("BT_VENDER").Enabled)
+        term.Quote("EURUSD", "1,10020", "1,10000", "20", "2.5", "0")
+        panel.Tick(2)
+        Assert.True(panel.Ctl(Of Button)("BT_VENDER").Enabled)
+    End Sub
+
+    <Fact>
     Public Sub Close_buy_and_close_sell_signal_the_terminal_the_notice_and_the_clones()
         PlaceHelpers(work, "MODL_02.EXE", "MODL_04.EXE")
         ListSecondaryTerminal()
@@ -236,6 +259,10 @@ Public Class GestorTests
         panel.Checked("ativ_cloner") = True
         panel("Buscar_lucro_comp") = "Botão subir Stop +30"
         panel("Buscar_lucro_vend") = "Botão descer Stop -50"
+        File.Delete(Path.Combine(work, "EURUSD.MODLE_09D"))
+        Directory.CreateDirectory(Path.Combine(work, "EURUSD.MODLE_09D"))
+        panel.Tick(11)
+        Directory.Delete(Path.Combine(work, "EURUSD.MODLE_09D"))
         panel.Tick(11)
         Assert.Equal({"Botão subir Stop +30"}, WorkFile("EURUSD.MODLE_09D"))
         Assert.Equal({"Botão subir Stop +30"}, File.ReadAllLines(term.Live("EURUSD.MODLE_09D")))
@@ -331,11 +358,13 @@ Public Class GestorTests
         panel.Tick(11)
         Assert.Equal("EURUSD", panel("MOEDA_CORRENT"))
 
+        WriteLines(work, "GBPUSD.MODLE_12D", "Arriscar 1 para ganhar 5")
         term.Write("01.MODLE_DX", "gbpusd")
         panel("auto_index_moed") = "01"
         panel.Checked("acompanahr_simb") = True
         panel.Tick(90)
         Assert.Equal("GBPUSD", panel("MOEDA_CORRENT"))
+        Assert.Equal("Arriscar 1 para ganhar 5", panel("Risco_Recomp"))
 
         WriteLines(work, "MODLE_04.DLL", "SEC\")
         panel.Invoke("Ler_tudo3")
@@ -400,6 +429,11 @@ Public Class GestorTests
         panel.Tick(11)
         Assert.Equal("Aberto $ 6,25", panel("COMP_STS"))
         Assert.Equal("Aberto $ -1", panel("VEND_STS"))
+        File.Delete(term.Live("EURUSD.MODLE_06D"))
+        For i = 1 To 2
+            panel.Tick(11)
+            Assert.Equal("Aberto $ 3,75", panel("COMP_STS"))
+        Next
     End Sub
 
     <Fact>
@@ -452,6 +486,11 @@ Public Class GestorTests
         Assert.Equal({True, False, False}, {filter("STOPLOSS_KeyPress", "7"c), filter("STOPLOSS_KeyPress", "."c), filter("STOPLOSS_KeyPress", "a"c)})
         Assert.Equal({True, True, False}, {filter("lotss_KeyPress", "7"c), filter("lotss_KeyPress", "."c), filter("lotss_KeyPress", ","c)})
         Assert.Equal({True, True, False}, {filter("Spready_max_KeyPress", "7"c), filter("Spready_max_KeyPress", ","c), filter("Spready_max_KeyPress", "."c)})
+        panel("lotss") = ""
+        filter("lotss_KeyPress", "5"c)
+        Assert.Equal("", panel("lotss"))
+        filter("lotss_KeyPress", "a"c)
+        Assert.Equal("0.01", panel("lotss"))
         panel.Ctl(Of ComboBox)("STOPLOSS").Focus()
         filter("STOPLOSS_KeyPress", ChrW(13))
         Assert.True(panel.Ctl(Of Button)("focusado").Focused)

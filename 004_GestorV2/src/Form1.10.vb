@@ -292,10 +292,11 @@ Partial Public Class Form1
 
 667:
 
-        ' Clearing all three boxes forces a new test before the next add.
+        ' Clearing all three boxes and hiding the found label forces a new test before the next add.
         end_clonn.Text = ""
         CLONER_REAJUSTS1.Text = ""
         LOCAL_SERVERS_CLONE.Text = ""
+        ok_clonne.Visible = False
 10:
 
 

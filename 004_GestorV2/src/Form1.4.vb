@@ -597,9 +597,10 @@ Partial Public Class Form1
         End If
 
 
-        ' Each setting is compared with its *_TR shadow copy. If any one differs, all shadows are
-        ' refreshed and SALVAR_TUDO runs once, not once per changed field. Booleans and the slider
-        ' value are stored in the shadows as text.
+        ' Each setting is compared with its *_TR shadow copy. If any one differs, all shadows but
+        ' the pair's are refreshed and SALVAR_TUDO runs once, not once per changed field; the pair's
+        ' shadow is left to the pair reset further down. Booleans and the slider value are stored
+        ' in the shadows as text.
         If STOPLOSS.Text <> STOPLOSS_TR.Text Or lotss_TR.Text <> lotss.Text Or MT4_ENDE_TR.Text <> MT4_ENDE.Text Or _
         linguagem_TRR.Text <> linguagem.Text Or cor_tela_TRR.Text <> cor_tela.Text Or MD_teste_TR.Text <> MD_teste.Checked _
         Or velocidade_loads.Text <> velocit.Value Or Spready_max_TR.Text <> Spready_max.Text Or MOEDA_CORRENT_TR.Text <> _
@@ -614,7 +615,6 @@ Partial Public Class Form1
             MD_teste_TR.Text = MD_teste.Checked
             velocidade_loads.Text = velocit.Value
             Spready_max_TR.Text = Spready_max.Text
-            MOEDA_CORRENT_TR.Text = MOEDA_CORRENT.Text
             auto_index_moed_tr.Text = auto_index_moed.Text
             acompanahr_simb_tr.Text = acompanahr_simb.Checked
 
@@ -1292,7 +1292,7 @@ Partial Public Class Form1
                         End If
                     End If
                     If VEND_STS.Text = TEXT_EMABE.Text + "$ 0" Then
-                        If cc_cont.Text = "0" Or cc_cont.Text = "" Then
+                        If vv_cont.Text = "0" Or vv_cont.Text = "" Then
                             If Not File.Exists(LOCAL_SERV.Text + (MOEDA_CORRENT.Text) & ".MODLE_02D") Then
                                 BT_VENDER.Enabled = True
                             End If

@@ -70,7 +70,7 @@ Partial Public Class Form1
                 ler_balanc = 0
                 Dim FILL As New FileStream(LOCAL_SERV.Text + MOEDA_CORRENT.Text + ".MODLE_15D", FileMode.Open)
                 Dim read As New StreamReader(FILL)
-                Dim value_str As String = read.ReadLine
+                Dim value_str As String = read.ReadLine & ""
                 '----
                 value_str = (value_str).Replace(".", ",")
                 accont_balanc.Text = value_str
@@ -199,16 +199,21 @@ Partial Public Class Form1
             Dim read As New StreamReader(FILL)
             '----
             cc_cont.Text = UCase(read.ReadLine) 'NUMERO1
-            Dim value_ccval As String = read.ReadLine
+            Dim value_ccval As String = read.ReadLine & ""
             value_ccval = (value_ccval).Replace(".", ",")
             cc_valoab.Text = value_ccval 'VALOR_aqu
             '----'---------------------------------------------------------------
             vv_cont.Text = UCase(read.ReadLine) 'NUMERO2
-            Dim value_vvval As String = read.ReadLine
+            Dim value_vvval As String = read.ReadLine & ""
             value_vvval = (value_vvval).Replace(".", ",")
             vv_valoab.Text = value_vvval 'VALOR_aqu
             '-------
             read.Close()
+        Else
+            ' With no position file the terminal's own values count as 0, so the sums below do
+            ' not add the launch amounts to the previous call's result.
+            cc_valoab.Text = 0
+            vv_valoab.Text = 0
         End If
 
 
@@ -327,13 +332,13 @@ Partial Public Class Form1
     End Sub
     Private Sub GRAVA_autoPOSI_()
 
-        On Error GoTo 68
+        On Error GoTo 69
 
         ' The _tr box holds the last value written, so a file is written only when the chosen
         ' target changes.
         If Buscar_lucro_comp.Text = Buscar_lucro_comp_tr.Text Then GoTo 1
-        ' The _tr box is updated before the writes, so a failed write is not retried until the
-        ' target changes again; the jump to 68 also skips the sell target on that call.
+        ' The _tr box is updated before the writes; a failed write clears both _tr boxes at 69,
+        ' so the next call writes both targets again.
         Buscar_lucro_comp_tr.Text = Buscar_lucro_comp.Text
 
         ' Written twice: once relative to the working directory and once under the server folder.
@@ -372,6 +377,10 @@ Partial Public Class Form1
         End If
 
 68:
+        Exit Sub
+69:
+        Buscar_lucro_comp_tr.Text = ""
+        Buscar_lucro_vend_tr.Text = ""
     End Sub
     Private Sub calk_01()
 

@@ -203,6 +203,7 @@ Partial Public Class Form1
 
         ' Reset first so a zero spread shows "$ 0" rather than a stale figure.
         tot_risc.Text = "$ 0"
+        tot_risc_zx.Text = 0
 
 
         If spready > 0 Then

@@ -115,14 +115,14 @@ Partial Public Class Form1
             Dim FS As New FileStream("MODLE_04.DLL", FileMode.Open)
             Dim reader As New StreamReader(FS)
             Dim bbbww As String
-            ' At most 100 lines are read. A blank line, a line of one or two spaces, or the end of
-            ' file adds nothing, while three or more spaces are added as an item.
+            ' The list is rebuilt from the file. At most 100 lines are read. A blank line, a line of
+            ' one or two spaces, or the end of file adds nothing, while three or more spaces are
+            ' added as an item.
+            LISTAR_SERV_CLONER.Items.Clear()
             For ux As Long = 1 To 100
                 bbbww = ""
                 bbbww = UCase(reader.ReadLine())
                 If bbbww <> "" And bbbww <> " " And bbbww <> "  " Then
-                    ' Items are appended and nothing here clears the list, so each call adds the
-                    ' file's entries again.
                     LISTAR_SERV_CLONER.Items.Add(bbbww)
                 End If
                 bbbww = ""

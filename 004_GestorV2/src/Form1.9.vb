@@ -265,14 +265,14 @@ aqui:
             e.Handled = True
         End If
         ' This runs before the pressed key is applied, so it tests the text as it was before this
-        ' keystroke.
-        If lotss.Text = "" Or lotss.Text = " " Then lotss.Text = "0.01"
+        ' keystroke. A digit typed into an empty box becomes the lot by itself.
+        If (lotss.Text = "" Or lotss.Text = " ") And Not Char.IsNumber(e.KeyChar) Then lotss.Text = "0.01"
     End Sub
 
     Private Sub STOPLOSS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles STOPLOSS.KeyPress
         If e.KeyChar = Convert.ToChar(Keys.Enter) Then focusado.Focus()
-        ' Only digits get through here, so a typed stop loss is always a whole number.
-        If Char.IsNumber(e.KeyChar) = False Then
+        ' Only digits and Backspace get through here, so a typed stop loss is always a whole number.
+        If Char.IsNumber(e.KeyChar) = False And e.KeyChar <> vbBack Then
             e.Handled = True
         End If
 
