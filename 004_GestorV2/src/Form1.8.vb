@@ -50,17 +50,19 @@ Partial Public Class Form1
         If File.Exists("MODLE_07.DLL") Then
             Dim FSALV As New FileStream("MODLE_07.DLL", FileMode.Open)
             Dim reader As New StreamReader(FSALV)
-            ' The line is converted to Boolean, so it must read as True/False or a number.
-            ' Anything else raises and ends the load.
-            MD_teste.Checked = reader.ReadLine
+            Dim linha As String = reader.ReadLine
             reader.Close()
+            ' The line is converted to Boolean once the file is closed, so it must read as
+            ' True/False or a number. Anything else raises and ends the load.
+            MD_teste.Checked = linha
         End If
         If File.Exists("MODLE_06.DLL") Then
             Dim FSALV As New FileStream("MODLE_06.DLL", FileMode.Open)
             Dim reader As New StreamReader(FSALV)
-            ' A value outside the TrackBar's range raises and ends the load.
-            velocit.Value = UCase(reader.ReadLine())
+            Dim linha As String = UCase(reader.ReadLine())
             reader.Close()
+            ' A value outside the TrackBar's range raises and ends the load, with the file closed.
+            velocit.Value = linha
         End If
         ' This lookup uses whatever MOEDA_CORRENT holds before MODLE_05.DLL below replaces it, so
         ' on the first call it can read a different symbol's file.
@@ -87,8 +89,9 @@ Partial Public Class Form1
         If File.Exists("MODLE_16.DLL") Then
             Dim FSALV As New FileStream("MODLE_16.DLL", FileMode.Open)
             Dim reader As New StreamReader(FSALV)
-            acompanahr_simb.Checked = reader.ReadLine
+            Dim linha As String = reader.ReadLine
             reader.Close()
+            acompanahr_simb.Checked = linha
         End If
         If File.Exists("MODLE_17.DLL") Then
             Dim FSALV As New FileStream("MODLE_17.DLL", FileMode.Open)
