@@ -12,11 +12,11 @@ if [ ${#need[@]} -gt 0 ]; then
 fi
 dotnet build Panel.slnx -nologo -v q -clp:NoSummary
 mkdir -p run
-cp 004_GestorV2/src/bin/Debug/net48/* run/
-cp 006_MODL01/src/bin/Debug/net48/MODL01.exe run/MODL_01.EXE
-cp 003_ENVIERCLONES/src/bin/Debug/net48/ENVIERCLONES.exe run/MODL_02.EXE
-cp 005_MODL03/src/bin/Debug/net48/MODL03.exe run/MODL_03.EXE
-cp 002_MODL07/src/bin/Debug/net48/MODL07.exe run/MODL_07.EXE
+cp GestorV2/src/bin/Debug/net48/* run/
+cp MODL01/src/bin/Debug/net48/MODL01.exe run/MODL_01.EXE
+cp ENVIERCLONES/src/bin/Debug/net48/ENVIERCLONES.exe run/MODL_02.EXE
+cp MODL03/src/bin/Debug/net48/MODL03.exe run/MODL_03.EXE
+cp MODL07/src/bin/Debug/net48/MODL07.exe run/MODL_07.EXE
 cp stubs/Notifier/bin/Debug/net48/Notifier.exe run/MODL_04.EXE
 cp stubs/StopCopier/bin/Debug/net48/StopCopier.exe run/MODL_05.EXE
 cp stubs/StopCopier/bin/Debug/net48/StopCopier.exe run/MODL_06.EXE
