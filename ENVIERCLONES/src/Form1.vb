@@ -38,7 +38,7 @@ Public Class Form1
                     ' The path is the server entry, then the symbol, then the extension, so each
                     ' entry must end with a folder separator. For example "C:\T1\FILES\" plus
                     ' "EURUSD" gives "C:\T1\FILES\EURUSD.MODLE_14D".
-                    Dim fs As New FileStream(CStr(Me.LISTA_SERVERS.Items(i1) & FECHE_VEND.Text & ".MODLE_14D"), FileMode.Create)
+                    Dim fs As New FileStream(Me.LISTA_SERVERS.Items(i1) & FECHE_VEND.Text & ".MODLE_14D", FileMode.Create)
                     Dim sw As New StreamWriter(fs)
                     sw.WriteLine("")
                     sw.Close()
@@ -57,7 +57,7 @@ Public Class Form1
             If FECHE_COMP.Text <> "" And FECHE_COMP.Text <> " " Then
                 For i1 As Long = 0 To Me.LISTA_SERVERS.Items.Count - 1 'O NOME DO SERVIDOT
 
-                    Dim fs As New FileStream(CStr(Me.LISTA_SERVERS.Items(i1) & FECHE_COMP.Text & ".MODLE_13D"), FileMode.Create)
+                    Dim fs As New FileStream(Me.LISTA_SERVERS.Items(i1) & FECHE_COMP.Text & ".MODLE_13D", FileMode.Create)
                     Dim sw As New StreamWriter(fs)
                     sw.WriteLine("")
                     sw.Close()
@@ -76,7 +76,7 @@ Public Class Form1
                 If LOTS1.Text <> "" Then
                     If IsNumeric(TAKPROFIT1.Text) AndAlso TAKPROFIT1.Text <> 0 And TAKPROFIT1.Text <> "0" Then
                         For i1 As Long = 0 To Me.LISTA_SERVERS.Items.Count - 1 'O NOME DO SERVIDOT
-                            Dim fs As New FileStream(CStr(Me.LISTA_SERVERS.Items(i1) & MOEDA1.Text & ".MODLE_07D"), FileMode.Create)
+                            Dim fs As New FileStream(Me.LISTA_SERVERS.Items(i1) & MOEDA1.Text & ".MODLE_07D", FileMode.Create)
                             Dim sw As New StreamWriter(fs)
                             sw.WriteLine(STOPLOSS1.Text)
                             sw.WriteLine(LOTS1.Text)
@@ -97,7 +97,7 @@ Public Class Form1
                     If TAKPROFIT1.Text = "0" OrElse IsNumeric(TAKPROFIT1.Text) AndAlso TAKPROFIT1.Text = 0 Then
                         For i1 As Long = 0 To Me.LISTA_SERVERS.Items.Count - 1 'O NOME DO SERVIDOT
 
-                            Dim fs As New FileStream(CStr(Me.LISTA_SERVERS.Items(i1) & MOEDA1.Text & ".MODLE_01D"), FileMode.Create)
+                            Dim fs As New FileStream(Me.LISTA_SERVERS.Items(i1) & MOEDA1.Text & ".MODLE_01D", FileMode.Create)
                             Dim sw As New StreamWriter(fs)
                             sw.WriteLine(LOTS1.Text)
                             sw.Close()
@@ -115,7 +115,7 @@ Public Class Form1
                 If LOTS2.Text <> "" Then
                     If IsNumeric(TAKPROFIT2.Text) AndAlso TAKPROFIT2.Text <> 0 And TAKPROFIT2.Text <> "0" Then
                         For i1 As Long = 0 To Me.LISTA_SERVERS.Items.Count - 1 'O NOME DO SERVIDOT
-                            Dim fs As New FileStream(CStr(Me.LISTA_SERVERS.Items(i1) & MOEDA2.Text & ".MODLE_08D"), FileMode.Create)
+                            Dim fs As New FileStream(Me.LISTA_SERVERS.Items(i1) & MOEDA2.Text & ".MODLE_08D", FileMode.Create)
                             Dim sw As New StreamWriter(fs)
                             sw.WriteLine(STOPLOSS2.Text)
                             sw.WriteLine(LOTS2.Text)
@@ -133,7 +133,7 @@ Public Class Form1
                     If TAKPROFIT2.Text = "0" OrElse IsNumeric(TAKPROFIT2.Text) AndAlso TAKPROFIT2.Text = 0 Then
                         For i1 As Long = 0 To Me.LISTA_SERVERS.Items.Count - 1 'O NOME DO SERVIDOT
 
-                            Dim fs As New FileStream(CStr(Me.LISTA_SERVERS.Items(i1) & MOEDA2.Text & ".MODLE_02D"), FileMode.Create)
+                            Dim fs As New FileStream(Me.LISTA_SERVERS.Items(i1) & MOEDA2.Text & ".MODLE_02D", FileMode.Create)
                             Dim sw As New StreamWriter(fs)
 
                             sw.WriteLine(LOTS2.Text)

@@ -437,11 +437,11 @@ Partial Public Class Form1
 
         ' A positive stop loss writes stop loss, lot and risk/reward to .MODLE_07D. A zero stop
         ' loss writes only the lot to .MODLE_01D. A negative value writes neither.
-        If CDbl(STOPLOSS.Text) > 0 Then
+        If STOPLOSS.Text > 0 Then
             If Spready_max.Text >= spredy_ja Then
                 ' acc_SERV_OK must be 1 and spredyx must not read "$ 0" before any file is
                 ' written. The same two values select the error messages further down.
-                If CDbl(acc_SERV_OK.Text) = 1 Then
+                If acc_SERV_OK.Text = 1 Then
                     If spredyx.Text <> "$ 0" Then
                         ' An existing order file is left untouched and nothing is sent, so a
                         ' pending order is never overwritten by a second click.
@@ -489,9 +489,9 @@ Partial Public Class Form1
             End If
         End If
 
-        If CDbl(STOPLOSS.Text) = 0 Then
+        If STOPLOSS.Text = 0 Then
             If Spready_max.Text >= spredy_ja Then
-                If CDbl(acc_SERV_OK.Text) = 1 Then
+                If acc_SERV_OK.Text = 1 Then
                     If spredyx.Text <> "$ 0" Then
                         If Not File.Exists(LOCAL_SERV.Text + MOEDA_CORRENT.Text + ".MODLE_01D") Then
                             Dim FSALV1 As New FileStream(LOCAL_SERV.Text + MOEDA_CORRENT.Text + ".MODLE_01D", FileMode.Create)
@@ -521,7 +521,7 @@ Partial Public Class Form1
             End If
         End If
 
-        If CDbl(acc_SERV_OK.Text) = 0 Then
+        If acc_SERV_OK.Text = 0 Then
             ' Messages appear only for the languages "PORTUGUÊS" and "INGLES". Any other value
             ' shows nothing.
             If UCase(linguagem.Text) = "PORTUGUÊS" Then

@@ -42,10 +42,10 @@ Partial Public Class Form1
 
 
         ' In test mode, an ATIVA_EM_TS value of 1 forbids cloning. Leaving test mode resets that
-        ' flag to 0. Non-numeric text in ATIVA_EM_TS raises an error in CDbl.
+        ' flag to 0. Non-numeric text in ATIVA_EM_TS raises an error in the comparison.
         If MD_teste.Checked = True Then
             VERIF_TESTE()
-            If CDbl(ATIVA_EM_TS.Text) = 1 Then ativ_cloner.Checked = False
+            If ATIVA_EM_TS.Text = 1 Then ativ_cloner.Checked = False
         Else
             ATIVA_EM_TS.Text = 0
         End If
@@ -1439,7 +1439,7 @@ Partial Public Class Form1
         If ativ_cloner.Checked = True Then
 
 
-            If CDbl(STOPLOSS.Text) > 0 Then
+            If STOPLOSS.Text > 0 Then
                 If cc_cont.Text = "0" Or cc_cont.Text = "" Then
                     If COMP_STS.Text <> TEXT_EMABE.Text + "$ 0" Then
                         BT_COMPRAR.Enabled = False
@@ -1450,7 +1450,7 @@ Partial Public Class Form1
         End If
         If ativ_cloner.Checked = True Then
 
-            If CDbl(STOPLOSS.Text) > 0 Then
+            If STOPLOSS.Text > 0 Then
                 If cc_cont.Text = "0" Or cc_cont.Text = "" Then
 
                     If COMP_STS.Text = TEXT_EMABE.Text + "$ 0" Then
@@ -1463,7 +1463,7 @@ Partial Public Class Form1
 
         If ativ_cloner.Checked = True Then
 
-            If CDbl(STOPLOSS.Text) > 0 Then
+            If STOPLOSS.Text > 0 Then
                 If vv_cont.Text = "0" Or vv_cont.Text = "" Then
                     If VEND_STS.Text <> TEXT_EMABE.Text + "$ 0" Then
                         BT_VENDER.Enabled = False
@@ -1473,7 +1473,7 @@ Partial Public Class Form1
         End If
         If ativ_cloner.Checked = True Then
 
-            If CDbl(STOPLOSS.Text) > 0 Then
+            If STOPLOSS.Text > 0 Then
                 If vv_cont.Text = "0" Or vv_cont.Text = "" Then
 
                     If VEND_STS.Text = TEXT_EMABE.Text + "$ 0" Then BT_VENDER.Enabled = True
@@ -1628,7 +1628,7 @@ ta_notooou:
         If acompanahr_simb.Checked = True Then MD_teste.Checked = False
 
         If MD_teste.Checked = True Then
-            If CDbl(ATIVA_EM_TS.Text) = 1 Then ativ_cloner.Checked = False
+            If ATIVA_EM_TS.Text = 1 Then ativ_cloner.Checked = False
         Else
             ATIVA_EM_TS.Text = 0
         End If
