@@ -14,7 +14,7 @@ Public Module ExitRun
         panel.Invoke("Button1_Click")
         For i = 1 To 100
             panel.Tick()
-            Console.WriteLine(panel.Field("lets_goo1"))
+            Console.WriteLine(panel.Field("largura_tela"))
         Next
         Return 3
     End Function

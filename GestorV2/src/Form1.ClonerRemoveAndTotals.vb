@@ -51,18 +51,18 @@ Partial Public Class Form1
             If LISTAR_SERV_CLONER.Items.Count > 0 Then
                 LED_STS_LAN_CLONER.BackColor = Color.Red
                 Dim meuarquivo1001 As FileStream
-                Dim escritorAC1001 As StreamReader
+                Dim leitorAC1001 As StreamReader
                 If (File.Exists("MODLE_14.DLL")) Then
                     meuarquivo1001 = New FileStream("MODLE_14.DLL", FileMode.Open)
-                    escritorAC1001 = New StreamReader(meuarquivo1001)
-                    VALOR_COMP_LAN.Text = escritorAC1001.ReadLine
-                    escritorAC1001.Close()
+                    leitorAC1001 = New StreamReader(meuarquivo1001)
+                    VALOR_COMP_LAN.Text = leitorAC1001.ReadLine
+                    leitorAC1001.Close()
                 End If
                 If (File.Exists("MODLE_15.DLL")) Then
                     meuarquivo1001 = New FileStream("MODLE_15.DLL", FileMode.Open)
-                    escritorAC1001 = New StreamReader(meuarquivo1001)
-                    VALOR_VEND_LAN.Text = escritorAC1001.ReadLine
-                    escritorAC1001.Close()
+                    leitorAC1001 = New StreamReader(meuarquivo1001)
+                    VALOR_VEND_LAN.Text = leitorAC1001.ReadLine
+                    leitorAC1001.Close()
                 End If
                 If (File.Exists("MODL_01.EXE")) Then
                     ' Shell does not wait, so a new instance starts on every tick while the file

@@ -336,22 +336,22 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub COMPRAR_SOB_STOP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles COMPRAR_SOB_STOP.Click
         On Error GoTo 10
-        Dim aspreadymass As StreamWriter
+        Dim escritor_stop As StreamWriter
         ' FileMode.Create overwrites the local copy every time. If this write fails, the server
         ' step is skipped.
-        Dim mydofs7 = New FileStream(MOEDA_CORRENT.Text + ".MODLE_17D", FileMode.Create)
-        aspreadymass = New StreamWriter(mydofs7)
-        aspreadymass.WriteLine(sub_som_stplc.Text)
-        aspreadymass.Close()
+        Dim arquivo_stop = New FileStream(MOEDA_CORRENT.Text + ".MODLE_17D", FileMode.Create)
+        escritor_stop = New StreamWriter(arquivo_stop)
+        escritor_stop.WriteLine(sub_som_stplc.Text)
+        escritor_stop.Close()
         ' LOCAL_SERV is joined to the name with no separator, so it must end with one. The server
         ' copy is written only when no file of that name exists there yet. The beep and the helper
         ' start happen only in that case.
         If System.IO.File.Exists(LOCAL_SERV.Text + MOEDA_CORRENT.Text + ".MODLE_17D") = False Then
-            Dim mydoCfs8 = New FileStream(LOCAL_SERV.Text + MOEDA_CORRENT.Text + ".MODLE_17D", FileMode.Create)
-            Dim aspreadymassw As StreamWriter
-            aspreadymassw = New StreamWriter(mydoCfs8)
-            aspreadymassw.WriteLine(sub_som_stplc.Text)
-            aspreadymassw.Close()
+            Dim arquivo_stop_serv = New FileStream(LOCAL_SERV.Text + MOEDA_CORRENT.Text + ".MODLE_17D", FileMode.Create)
+            Dim escritor_stop_serv As StreamWriter
+            escritor_stop_serv = New StreamWriter(arquivo_stop_serv)
+            escritor_stop_serv.WriteLine(sub_som_stplc.Text)
+            escritor_stop_serv.Close()
             Beep()
             ' The helper starts only when replication is checked and ATIVA_EM_TS is exactly "0".
             If ativ_cloner.Checked = True Then
@@ -371,17 +371,17 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub VENDER_SOB_STOP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VENDER_SOB_STOP.Click
         On Error GoTo 10
-        Dim aspreadymass As StreamWriter
-        Dim mydofs7 = New FileStream(MOEDA_CORRENT.Text + ".MODLE_18D", FileMode.Create)
-        aspreadymass = New StreamWriter(mydofs7)
-        aspreadymass.WriteLine(sub_som_stplv.Text)
-        aspreadymass.Close()
+        Dim escritor_stop As StreamWriter
+        Dim arquivo_stop = New FileStream(MOEDA_CORRENT.Text + ".MODLE_18D", FileMode.Create)
+        escritor_stop = New StreamWriter(arquivo_stop)
+        escritor_stop.WriteLine(sub_som_stplv.Text)
+        escritor_stop.Close()
         If System.IO.File.Exists(LOCAL_SERV.Text + MOEDA_CORRENT.Text + ".MODLE_18D") = False Then
-            Dim mydoCfs8 = New FileStream(LOCAL_SERV.Text + MOEDA_CORRENT.Text + ".MODLE_18D", FileMode.Create)
-            Dim aspreadymassw As StreamWriter
-            aspreadymassw = New StreamWriter(mydoCfs8)
-            aspreadymassw.WriteLine(sub_som_stplv.Text)
-            aspreadymassw.Close()
+            Dim arquivo_stop_serv = New FileStream(LOCAL_SERV.Text + MOEDA_CORRENT.Text + ".MODLE_18D", FileMode.Create)
+            Dim escritor_stop_serv As StreamWriter
+            escritor_stop_serv = New StreamWriter(arquivo_stop_serv)
+            escritor_stop_serv.WriteLine(sub_som_stplv.Text)
+            escritor_stop_serv.Close()
             Beep()
             If ativ_cloner.Checked = True Then
                 If ATIVA_EM_TS.Text = "0" Then

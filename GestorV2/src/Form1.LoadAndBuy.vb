@@ -363,9 +363,9 @@ Partial Public Class Form1
         End If
         ' FileMode.Create replaces any existing RESSET.KEY with a single empty line.
         Dim FSALV As New FileStream(LOCAL_SERV.Text + "RESSET.KEY", FileMode.Create)
-        Dim reader As New StreamWriter(FSALV)
-        reader.WriteLine("")
-        reader.Close()
+        Dim writer As New StreamWriter(FSALV)
+        writer.WriteLine("")
+        writer.Close()
         _NON_.Text = ""
         MSG_SERV.Text = ""
         TIP_ACT.Text = ""
@@ -447,23 +447,23 @@ Partial Public Class Form1
                         ' pending order is never overwritten by a second click.
                         If Not File.Exists(LOCAL_SERV.Text + MOEDA_CORRENT.Text + ".MODLE_07D") Then
                             Dim FSALV1 As New FileStream(LOCAL_SERV.Text + MOEDA_CORRENT.Text + ".MODLE_07D", FileMode.Create)
-                            Dim reader1 As New StreamWriter(FSALV1)
+                            Dim writer1 As New StreamWriter(FSALV1)
 
-                            reader1.WriteLine(STOPLOSS.Text)
-                            reader1.WriteLine(lotss.Text)
-                            reader1.WriteLine(RSK_REC.Text)
-                            reader1.Close()
+                            writer1.WriteLine(STOPLOSS.Text)
+                            writer1.WriteLine(lotss.Text)
+                            writer1.WriteLine(RSK_REC.Text)
+                            writer1.Close()
 
                             Beep()
 
                             If MD_teste.Checked = False Then
                                 Dim FSALV As New FileStream("MODL_04.CFG", FileMode.Create)
-                                Dim reader As New StreamWriter(FSALV)
+                                Dim writer As New StreamWriter(FSALV)
                                 ' The fields are joined with "#" and the line ends in "# ". For
-                                ' example, stop loss 20, risk 3 and message X give "*#B#" + JUPTER
-                                ' + "#20#3#X# ".
-                                reader.WriteLine("*#B#" + JUPTER + "#" + STOPLOSS.Text + "#" + RSK_REC.Text + "#" + MSG_SERV.Text + "# ")
-                                reader.Close()
+                                ' example, stop loss 20, risk 3 and message X give "*#B#" +
+                                ' codigo_moeda + "#20#3#X# ".
+                                writer.WriteLine("*#B#" + codigo_moeda + "#" + STOPLOSS.Text + "#" + RSK_REC.Text + "#" + MSG_SERV.Text + "# ")
+                                writer.Close()
                                 If File.Exists("MODL_04.EXE") Then
                                     Call Shell("MODL_04.EXE", AppWinStyle.MinimizedFocus)
                                 End If
@@ -474,12 +474,12 @@ Partial Public Class Form1
                                     ' The cloner file holds four lines in a fixed order: symbol in
                                     ' upper case, stop loss, lot and risk/reward.
                                     Dim FSALV As New FileStream("MODLE_03.DLL", FileMode.Create)
-                                    Dim reader As New StreamWriter(FSALV)
-                                    reader.WriteLine(UCase(MOEDA_CORRENT.Text))
-                                    reader.WriteLine(STOPLOSS.Text)
-                                    reader.WriteLine(lotss.Text)
-                                    reader.WriteLine(RSK_REC.Text)
-                                    reader.Close()
+                                    Dim writer As New StreamWriter(FSALV)
+                                    writer.WriteLine(UCase(MOEDA_CORRENT.Text))
+                                    writer.WriteLine(STOPLOSS.Text)
+                                    writer.WriteLine(lotss.Text)
+                                    writer.WriteLine(RSK_REC.Text)
+                                    writer.Close()
                                     Call Shell("MODL_02.EXE", AppWinStyle.MinimizedFocus)
                                 End If
                             End If
@@ -495,23 +495,23 @@ Partial Public Class Form1
                     If spredyx.Text <> "$ 0" Then
                         If Not File.Exists(LOCAL_SERV.Text + MOEDA_CORRENT.Text + ".MODLE_01D") Then
                             Dim FSALV1 As New FileStream(LOCAL_SERV.Text + MOEDA_CORRENT.Text + ".MODLE_01D", FileMode.Create)
-                            Dim reader1 As New StreamWriter(FSALV1)
-                            reader1.WriteLine(lotss.Text)
-                            reader1.Close()
+                            Dim writer1 As New StreamWriter(FSALV1)
+                            writer1.WriteLine(lotss.Text)
+                            writer1.Close()
 
                             Beep()
 
                             If ativ_cloner.Checked = True Then
                                 If File.Exists("MODL_02.EXE") Then
                                     Dim FSALV As New FileStream("MODLE_03.DLL", FileMode.Create)
-                                    Dim reader As New StreamWriter(FSALV)
-                                    reader.WriteLine(UCase(MOEDA_CORRENT.Text))
+                                    Dim writer As New StreamWriter(FSALV)
+                                    writer.WriteLine(UCase(MOEDA_CORRENT.Text))
                                     ' Without a stop loss, the stop loss and risk/reward lines are
                                     ' written as "0", so the four-line layout stays the same.
-                                    reader.WriteLine("0")
-                                    reader.WriteLine(lotss.Text)
-                                    reader.WriteLine("0")
-                                    reader.Close()
+                                    writer.WriteLine("0")
+                                    writer.WriteLine(lotss.Text)
+                                    writer.WriteLine("0")
+                                    writer.Close()
                                     Call Shell("MODL_02.EXE", AppWinStyle.MinimizedFocus)
                                 End If
                             End If

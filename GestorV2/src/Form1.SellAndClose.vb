@@ -59,7 +59,7 @@ Partial Public Class Form1
                                 Str_Escr = New StreamWriter(Str_Busc)
                                 ' Fields are separated by '#'. The tag after "*#" marks the event:
                                 ' S here, CB and CS in the close handlers.
-                                Str_Escr.WriteLine("*#S#" + JUPTER + "#" + STOPLOSS.Text + "#" + RSK_REC.Text + "#" + MSG_SERV.Text + "# ")
+                                Str_Escr.WriteLine("*#S#" + codigo_moeda + "#" + STOPLOSS.Text + "#" + RSK_REC.Text + "#" + MSG_SERV.Text + "# ")
                                 Str_Escr.Close()
                                 ' Shell does not wait for the program to finish. The CFG file is
                                 ' closed first so it is complete when MODL_04 reads it.
@@ -183,7 +183,7 @@ aqui:
                 'ENVIAR EMAIL DE FECH DE POSIÇÃO 
                 Str_Busc = New FileStream("MODL_04.CFG", FileMode.Create)
                 Str_Escr = New StreamWriter(Str_Busc)
-                Str_Escr.WriteLine("*#CB#" + JUPTER + "#" + STOPLOSS.Text + "#" + RSK_REC.Text + "#" + MSG_SERV.Text + "# ")
+                Str_Escr.WriteLine("*#CB#" + codigo_moeda + "#" + STOPLOSS.Text + "#" + RSK_REC.Text + "#" + MSG_SERV.Text + "# ")
                 Str_Escr.Close()
                 If File.Exists("MODL_04.EXE") Then Call Shell("MODL_04.EXE", 2)
             End If
@@ -223,7 +223,7 @@ aqui:
                 'ENVIAR EMAIL DE FECH DE POSIÇÃO 
                 Str_Busc = New FileStream("MODL_04.CFG", FileMode.Create)
                 Str_Escr = New StreamWriter(Str_Busc)
-                Str_Escr.WriteLine("*#CS#" + JUPTER + "#" + STOPLOSS.Text + "#" + RSK_REC.Text + "#" + MSG_SERV.Text + "# ")
+                Str_Escr.WriteLine("*#CS#" + codigo_moeda + "#" + STOPLOSS.Text + "#" + RSK_REC.Text + "#" + MSG_SERV.Text + "# ")
                 Str_Escr.Close()
                 If File.Exists("MODL_04.EXE") Then Call Shell("MODL_04.EXE", 2)
             End If

@@ -60,10 +60,10 @@ Partial Public Class Form1
 
 
 
-        ' zoower cycles through 0 to 10, so blocks keyed to one of its values run once every 11
-        ' ticks.
-        zoower += 1
-        If zoower > 10 Then zoower = 0
+        ' passo_ciclo cycles through 0 to 10, so blocks keyed to one of its values run once every
+        ' 11 ticks.
+        passo_ciclo += 1
+        If passo_ciclo > 10 Then passo_ciclo = 0
 
         If society = 1 Then
 
@@ -629,10 +629,10 @@ Partial Public Class Form1
             SALVAR_TUDO2()
         End If
 
-        ' Once per 11-tick zoower cycle, the terminal folder is looked up with and without a
+        ' Once per 11-tick passo_ciclo cycle, the terminal folder is looked up with and without a
         ' trailing backslash. Example: "C:\T" finds "C:\T\terminal.exe" on the second try, so
         ' LOCAL_SERV becomes "C:\T\MQL4\Files\", or "C:\T\tester\files\" in test mode.
-        If zoower = 2 Then
+        If passo_ciclo = 2 Then
             acc_SERV_OK.Text = 0
 
             If File.Exists(MT4_ENDE.Text & "terminal.exe") Then
@@ -723,7 +723,7 @@ Partial Public Class Form1
         ' Text matching none of the twelve entries is reset to 1 to 3 in the current language and
         ' RSK_REC to 3. With a language other than the two known ones, the text stays and RSK_REC
         ' is still 3.
-        If zoower = 4 Then
+        If passo_ciclo = 4 Then
 
             If LTrim(RTrim(UCase(Risco_Recomp.Text))) = LTrim(RTrim(UCase("Arriscar 1 para ganhar 1"))) Then RSK_REC.Text = 1
             If LTrim(RTrim(UCase(Risco_Recomp.Text))) = LTrim(RTrim(UCase("Arriscar 1 para ganhar 2"))) Then RSK_REC.Text = 2
@@ -820,7 +820,7 @@ Partial Public Class Form1
         End If
         ' A side whose close button is disabled has no position to manage, so its profit mode goes
         ' back to fixed positions.
-        If zoower = 3 Then
+        If passo_ciclo = 3 Then
             If FECH_COMPRA.Enabled = False Then
 
                 If UCase(linguagem.Text) = "PORTUGUÊS" Then Buscar_lucro_comp.Text = "Posições Fixas"
@@ -917,45 +917,45 @@ Partial Public Class Form1
             End If
         End If
 
-        ' JUPTER is recomputed only when the pair changes, tracked through MOEDA_CORRENT_GH. Pairs
-        ' not listed get "??".
-        If zoower = 4 Then
+        ' codigo_moeda is recomputed only when the pair changes, tracked through MOEDA_CORRENT_GH.
+        ' Pairs not listed get "??".
+        If passo_ciclo = 4 Then
             If MOEDA_CORRENT.Text <> MOEDA_CORRENT_GH.Text Then
                 MOEDA_CORRENT_GH.Text = MOEDA_CORRENT.Text
-                JUPTER = "??"
+                codigo_moeda = "??"
 
-                If MOEDA_CORRENT.Text = "EURUSD" Then JUPTER = "1"
-                If MOEDA_CORRENT.Text = "GBPUSD" Then JUPTER = "2"
-                If MOEDA_CORRENT.Text = "USDCAD" Then JUPTER = "3"
-                If MOEDA_CORRENT.Text = "GBPJPY" Then JUPTER = "4"
-                If MOEDA_CORRENT.Text = "USDJPY" Then JUPTER = "5"
-                If MOEDA_CORRENT.Text = "EURAUD" Then JUPTER = "6"
-                If MOEDA_CORRENT.Text = "GBPCAD" Then JUPTER = "7"
-                If MOEDA_CORRENT.Text = "AUDCAD" Then JUPTER = "8"
-                If MOEDA_CORRENT.Text = "AUDCHF" Then JUPTER = "9"
-                If MOEDA_CORRENT.Text = "AUDJPY" Then JUPTER = "11"
-                If MOEDA_CORRENT.Text = "AUDNZD" Then JUPTER = "12"
-                If MOEDA_CORRENT.Text = "AUDUSD" Then JUPTER = "13"
-                If MOEDA_CORRENT.Text = "CADCHF" Then JUPTER = "14"
-                If MOEDA_CORRENT.Text = "CADJPY" Then JUPTER = "15"
-                If MOEDA_CORRENT.Text = "CHFJPY" Then JUPTER = "16"
-                If MOEDA_CORRENT.Text = "EURCAD" Then JUPTER = "17"
-                If MOEDA_CORRENT.Text = "EURCHF" Then JUPTER = "18"
-                If MOEDA_CORRENT.Text = "EURGBP" Then JUPTER = "19"
-                If MOEDA_CORRENT.Text = "EURJPY" Then JUPTER = "20"
-                If MOEDA_CORRENT.Text = "EURNZD" Then JUPTER = "21"
-                If MOEDA_CORRENT.Text = "GBPAUD" Then JUPTER = "22"
-                If MOEDA_CORRENT.Text = "GBPCHF" Then JUPTER = "23"
-                If MOEDA_CORRENT.Text = "GBPNZD" Then JUPTER = "24"
-                If MOEDA_CORRENT.Text = "NZDAUD" Then JUPTER = "25"
-                If MOEDA_CORRENT.Text = "NZDCAD" Then JUPTER = "26"
-                If MOEDA_CORRENT.Text = "NZDCHF" Then JUPTER = "27"
-                If MOEDA_CORRENT.Text = "NZDGBP" Then JUPTER = "28"
-                If MOEDA_CORRENT.Text = "NZDJPY" Then JUPTER = "29"
-                If MOEDA_CORRENT.Text = "NZDUSD" Then JUPTER = "30"
-                If MOEDA_CORRENT.Text = "USDAUD" Then JUPTER = "31"
-                If MOEDA_CORRENT.Text = "USDCHF" Then JUPTER = "32"
-                If MOEDA_CORRENT.Text = "USDNZD" Then JUPTER = "33"
+                If MOEDA_CORRENT.Text = "EURUSD" Then codigo_moeda = "1"
+                If MOEDA_CORRENT.Text = "GBPUSD" Then codigo_moeda = "2"
+                If MOEDA_CORRENT.Text = "USDCAD" Then codigo_moeda = "3"
+                If MOEDA_CORRENT.Text = "GBPJPY" Then codigo_moeda = "4"
+                If MOEDA_CORRENT.Text = "USDJPY" Then codigo_moeda = "5"
+                If MOEDA_CORRENT.Text = "EURAUD" Then codigo_moeda = "6"
+                If MOEDA_CORRENT.Text = "GBPCAD" Then codigo_moeda = "7"
+                If MOEDA_CORRENT.Text = "AUDCAD" Then codigo_moeda = "8"
+                If MOEDA_CORRENT.Text = "AUDCHF" Then codigo_moeda = "9"
+                If MOEDA_CORRENT.Text = "AUDJPY" Then codigo_moeda = "11"
+                If MOEDA_CORRENT.Text = "AUDNZD" Then codigo_moeda = "12"
+                If MOEDA_CORRENT.Text = "AUDUSD" Then codigo_moeda = "13"
+                If MOEDA_CORRENT.Text = "CADCHF" Then codigo_moeda = "14"
+                If MOEDA_CORRENT.Text = "CADJPY" Then codigo_moeda = "15"
+                If MOEDA_CORRENT.Text = "CHFJPY" Then codigo_moeda = "16"
+                If MOEDA_CORRENT.Text = "EURCAD" Then codigo_moeda = "17"
+                If MOEDA_CORRENT.Text = "EURCHF" Then codigo_moeda = "18"
+                If MOEDA_CORRENT.Text = "EURGBP" Then codigo_moeda = "19"
+                If MOEDA_CORRENT.Text = "EURJPY" Then codigo_moeda = "20"
+                If MOEDA_CORRENT.Text = "EURNZD" Then codigo_moeda = "21"
+                If MOEDA_CORRENT.Text = "GBPAUD" Then codigo_moeda = "22"
+                If MOEDA_CORRENT.Text = "GBPCHF" Then codigo_moeda = "23"
+                If MOEDA_CORRENT.Text = "GBPNZD" Then codigo_moeda = "24"
+                If MOEDA_CORRENT.Text = "NZDAUD" Then codigo_moeda = "25"
+                If MOEDA_CORRENT.Text = "NZDCAD" Then codigo_moeda = "26"
+                If MOEDA_CORRENT.Text = "NZDCHF" Then codigo_moeda = "27"
+                If MOEDA_CORRENT.Text = "NZDGBP" Then codigo_moeda = "28"
+                If MOEDA_CORRENT.Text = "NZDJPY" Then codigo_moeda = "29"
+                If MOEDA_CORRENT.Text = "NZDUSD" Then codigo_moeda = "30"
+                If MOEDA_CORRENT.Text = "USDAUD" Then codigo_moeda = "31"
+                If MOEDA_CORRENT.Text = "USDCHF" Then codigo_moeda = "32"
+                If MOEDA_CORRENT.Text = "USDNZD" Then codigo_moeda = "33"
 
 
             End If
@@ -963,7 +963,7 @@ Partial Public Class Form1
 
         ' A pair missing from this list, compared with exact case, is reset to EURUSD. This list
         ' has to stay in step with the pair list above.
-        If zoower = 5 Then
+        If passo_ciclo = 5 Then
 
             If MOEDA_CORRENT.Text <> "EURUSD" Then
 
@@ -1097,7 +1097,7 @@ Partial Public Class Form1
 
         End If
         ' Only two-digit codes from "01" to "40" are kept. A single digit such as "1" is cleared.
-        If zoower = 6 Then
+        If passo_ciclo = 6 Then
             If auto_index_moed.Text <> "01" And auto_index_moed.Text <> "02" And auto_index_moed.Text <> "03" And _
      auto_index_moed.Text <> "04" And auto_index_moed.Text <> "05" And auto_index_moed.Text <> "06" And _
       auto_index_moed.Text <> "07" And auto_index_moed.Text <> "08" And auto_index_moed.Text <> "09" And _
@@ -1118,9 +1118,9 @@ Partial Public Class Form1
 
 
         ' The counter stops at 10, so REMOV_INI runs only once, on the tick the counter reaches 8.
-        If ZIG_SSS < 10 Then ZIG_SSS += 1
+        If cont_inicio < 10 Then cont_inicio += 1
 
-        If ZIG_SSS = 8 Then REMOV_INI()
+        If cont_inicio = 8 Then REMOV_INI()
 
 
         ' Each status light returns to blue after more than 10 ticks on any other color.
@@ -1143,19 +1143,19 @@ Partial Public Class Form1
         ' height 53. liberado is cleared only once the full width is reached.
         If sair_sys <> 1 Then
 
-            If lets_goo1 < 576 Then lets_goo1 += 10
+            If largura_tela < 576 Then largura_tela += 10
 
-            If lets_goo2 < 317 Then lets_goo2 += 6
+            If altura_tela < 317 Then altura_tela += 6
 
-            If lets_goo2 >= 317 Then lets_goo2 = 317
-            If lets_goo1 >= 576 Then
-                lets_goo1 = 576
+            If altura_tela >= 317 Then altura_tela = 317
+            If largura_tela >= 576 Then
+                largura_tela = 576
                 liberado = 0
 
 
             End If
 
-            Size = New Point(lets_goo1, lets_goo2)
+            Size = New Point(largura_tela, altura_tela)
 
             If Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None Then Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedSingle
 
@@ -1166,16 +1166,16 @@ Partial Public Class Form1
         If sair_sys = 1 Then
 
 
-            If lets_goo1 > 0 Then lets_goo1 -= 10
+            If largura_tela > 0 Then largura_tela -= 10
 
-            If lets_goo2 > 0 Then lets_goo2 -= 6
+            If altura_tela > 0 Then altura_tela -= 6
 
-            If lets_goo2 <= 0 Then lets_goo2 = 0
-            If lets_goo1 <= 0 Then lets_goo1 = 0
+            If altura_tela <= 0 Then altura_tela = 0
+            If largura_tela <= 0 Then largura_tela = 0
 
-            Size = New Point(lets_goo1, lets_goo2)
+            Size = New Point(largura_tela, altura_tela)
 
-            If lets_goo1 = 0 And lets_goo2 = 0 Then End
+            If largura_tela = 0 And altura_tela = 0 Then End
 
         End If
 
@@ -1517,7 +1517,7 @@ Partial Public Class Form1
         caukula_risko()
         ' Each stop step maps to "1" to "10", for +10 to +100 or -10 to -100, in either language.
         ' Fixed and profit modes clear the value.
-        If zoower = 9 Then
+        If passo_ciclo = 9 Then
             If UCase(Buscar_lucro_vend.Text) = UCase("Posições Fixas") Or UCase(Buscar_lucro_vend.Text) = UCase("Buscar Lucro") Or UCase(Buscar_lucro_vend.Text) = "" Then sub_som_stplv.Text = ""
             If UCase(Buscar_lucro_vend.Text) = UCase("Fixed Positions") Or UCase(Buscar_lucro_vend.Text) = UCase("Search Profit") Or UCase(Buscar_lucro_vend.Text) = " " Then sub_som_stplv.Text = ""
             If UCase(Buscar_lucro_comp.Text) = UCase("Posições Fixas") Or UCase(Buscar_lucro_comp.Text) = UCase("Buscar Lucro") Or UCase(Buscar_lucro_comp.Text) = "" Then sub_som_stplc.Text = ""

@@ -165,8 +165,8 @@ Partial Public Class Form1
     ''' form.
     ''' </summary>
     Dim liberado As Long
-    Dim lets_goo1 As Long
-    Dim lets_goo2 As Long
+    Dim largura_tela As Long
+    Dim altura_tela As Long
     Dim sair_sys As Long
     Dim Spreads_reajust As Integer
     ''' <summary>
@@ -201,8 +201,8 @@ Partial Public Class Form1
     Dim CONT_LED_RESST As Long
     Dim cont_sts_let_sis As Long
     Dim cont_sts_let_sis1 As Long
-    Dim JUPTER As String
-    Dim ZIG_SSS As Long
+    Dim codigo_moeda As String
+    Dim cont_inicio As Long
     Dim sts_led_sprid As Long
     ''' <summary>
     ''' Integer is 32-bit while most counters here are Long (64-bit). Copying a Long above
@@ -226,6 +226,6 @@ Partial Public Class Form1
     Dim JUJUK As Integer
     Dim ASTY As String
     Dim ASTY2 As String
-    Dim ZOOWER As Long
+    Dim passo_ciclo As Long
 
 End Class
