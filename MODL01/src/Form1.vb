@@ -73,27 +73,23 @@ Public Class Form1
             SOMADOR_ORDS_VEND_ESCRAVY_X.Items.Clear()
 
 
-            Dim XPX1 As Long
+            Dim i_serv As Long
 
-            For XPX1 = 0 To (LISTAR_SERV_CLONER.Items.Count - 1)
+            For i_serv = 0 To (LISTAR_SERV_CLONER.Items.Count - 1)
                 ' A terminal whose file is missing is left out of both lists and of the sums.
-                If System.IO.File.Exists(LISTAR_SERV_CLONER.Items.Item(XPX1) & MOEDA_CORRENT.Text & ".MODLE_06D") = False Then Continue For
+                If System.IO.File.Exists(LISTAR_SERV_CLONER.Items.Item(i_serv) & MOEDA_CORRENT.Text & ".MODLE_06D") = False Then Continue For
 
-                Dim t As System.IO.FileStream = New System.IO.FileStream(LISTAR_SERV_CLONER.Items.Item(XPX1) & MOEDA_CORRENT.Text & ".MODLE_06D", System.IO.FileMode.Open)
+                Dim t As System.IO.FileStream = New System.IO.FileStream(LISTAR_SERV_CLONER.Items.Item(i_serv) & MOEDA_CORRENT.Text & ".MODLE_06D", System.IO.FileMode.Open)
                 Dim sr As System.IO.StreamReader = New System.IO.StreamReader(t)
 
-                Dim sx_X3 As String = ""
-
-                sx_X3 = UCase(sr.ReadLine)
+                sr.ReadLine() ' buy count, not summed
 
 
                 Dim SOMADOR_ORDS_COMP As String = sr.ReadLine & ""
                 SOMADOR_ORDS_COMP = SOMADOR_ORDS_COMP.Replace(".", ",")
                 SOMADOR_ORDS_COMP_ESCRAVY.Items.Add(SOMADOR_ORDS_COMP)
 
-                Dim sx_X2 As String = ""
-
-                sx_X2 = UCase(sr.ReadLine)
+                sr.ReadLine() ' sell count, not summed
 
                 Dim SOMADOR_ORDS_VEND As String = sr.ReadLine & ""
                 SOMADOR_ORDS_VEND = SOMADOR_ORDS_VEND.Replace(".", ",")
@@ -106,19 +102,17 @@ Public Class Form1
 
             ' Second read of the same files, in the same order, so each index points to the same
             ' account in both list pairs.
-            For XPX1 = 0 To (LISTAR_SERV_CLONER.Items.Count - 1)
-                If System.IO.File.Exists(LISTAR_SERV_CLONER.Items.Item(XPX1) & MOEDA_CORRENT.Text & ".MODLE_06D") = False Then Continue For
+            For i_serv = 0 To (LISTAR_SERV_CLONER.Items.Count - 1)
+                If System.IO.File.Exists(LISTAR_SERV_CLONER.Items.Item(i_serv) & MOEDA_CORRENT.Text & ".MODLE_06D") = False Then Continue For
 
-                Dim t As System.IO.FileStream = New System.IO.FileStream(LISTAR_SERV_CLONER.Items.Item(XPX1) & MOEDA_CORRENT.Text & ".MODLE_06D", System.IO.FileMode.Open)
+                Dim t As System.IO.FileStream = New System.IO.FileStream(LISTAR_SERV_CLONER.Items.Item(i_serv) & MOEDA_CORRENT.Text & ".MODLE_06D", System.IO.FileMode.Open)
                 Dim sr As System.IO.StreamReader = New System.IO.StreamReader(t)
-                Dim sx_X3_X As String = ""
-                sx_X3_X = UCase(sr.ReadLine)
+                sr.ReadLine()
                 Dim SOMADOR_ORDS_COMP_X As String = ""
                 SOMADOR_ORDS_COMP_X = sr.ReadLine & ""
                 SOMADOR_ORDS_COMP_X = SOMADOR_ORDS_COMP_X.Replace(".", ",")
                 SOMADOR_ORDS_COMP_ESCRAVY_X.Items.Add(SOMADOR_ORDS_COMP_X)
-                Dim sx_X2_X As String = ""
-                sx_X2_X = UCase(sr.ReadLine)
+                sr.ReadLine()
                 Dim SOMADOR_ORDS_VENDS_X As String = sr.ReadLine & ""
                 SOMADOR_ORDS_VENDS_X = SOMADOR_ORDS_VENDS_X.Replace(".", ",")
                 SOMADOR_ORDS_VEND_ESCRAVY_X.Items.Add(SOMADOR_ORDS_VENDS_X)
@@ -126,20 +120,17 @@ Public Class Form1
             Next
 
 
-            Dim SOMADOR_ORDS_COMP_SOMAD As Double = 0
-
-            Dim XPX2 As Long
-            Dim XPX3 As Long
+            Dim i_comp As Long
+            Dim i_vend As Long
 
             VALOR_COMP_LAN.Text = "0"
 
-            For XPX2 = 0 To SOMADOR_ORDS_COMP_ESCRAVY.Items.Count - 1
+            For i_comp = 0 To SOMADOR_ORDS_COMP_ESCRAVY.Items.Count - 1
                 ' An account counts only if both reads agree. A file rewritten between the passes,
                 ' or one too short to hold the value, is left out of the sum.
-                If SOMADOR_ORDS_COMP_ESCRAVY.Items(XPX2) = SOMADOR_ORDS_COMP_ESCRAVY_X.Items(XPX2) And SOMADOR_ORDS_COMP_ESCRAVY.Items(XPX2) <> "" Then
-                    Dim COMPRAD_ESCRAV As String = SOMADOR_ORDS_COMP_ESCRAVY.Items(XPX2)
+                If SOMADOR_ORDS_COMP_ESCRAVY.Items(i_comp) = SOMADOR_ORDS_COMP_ESCRAVY_X.Items(i_comp) And SOMADOR_ORDS_COMP_ESCRAVY.Items(i_comp) <> "" Then
                     ' Read with a decimal comma, whatever the machine's culture.
-                    Dim COMPRAD_ESCRAV_FINAL As Double = Convert.ToDouble(COMPRAD_ESCRAV, New System.Globalization.CultureInfo("pt-BR"))
+                    Dim COMPRAD_ESCRAV_FINAL As Double = Convert.ToDouble(SOMADOR_ORDS_COMP_ESCRAVY.Items(i_comp), New System.Globalization.CultureInfo("pt-BR"))
                     ' String plus Double adds as numbers, then is stored back as text: "0" + 2,5
                     ' gives "2,5", then + 1 gives "3,5".
                     VALOR_COMP_LAN.Text = VALOR_COMP_LAN.Text + COMPRAD_ESCRAV_FINAL
@@ -149,11 +140,10 @@ Public Class Form1
 
             VALOR_VEND_LAN.Text = "0"
 
-            For XPX3 = 0 To SOMADOR_ORDS_VEND_ESCRAVY.Items.Count - 1
-                If SOMADOR_ORDS_VEND_ESCRAVY.Items(XPX3) = SOMADOR_ORDS_VEND_ESCRAVY_X.Items(XPX3) And SOMADOR_ORDS_VEND_ESCRAVY.Items(XPX3) <> "" Then
-                    Dim VEND_ESCRAV As String = SOMADOR_ORDS_VEND_ESCRAVY.Items(XPX3)
-                    Dim COMPRAD_VEND_FINAL As Double = Convert.ToDouble(VEND_ESCRAV, New System.Globalization.CultureInfo("pt-BR"))
-                    VALOR_VEND_LAN.Text = VALOR_VEND_LAN.Text + COMPRAD_VEND_FINAL
+            For i_vend = 0 To SOMADOR_ORDS_VEND_ESCRAVY.Items.Count - 1
+                If SOMADOR_ORDS_VEND_ESCRAVY.Items(i_vend) = SOMADOR_ORDS_VEND_ESCRAVY_X.Items(i_vend) And SOMADOR_ORDS_VEND_ESCRAVY.Items(i_vend) <> "" Then
+                    Dim VEND_ESCRAV_FINAL As Double = Convert.ToDouble(SOMADOR_ORDS_VEND_ESCRAVY.Items(i_vend), New System.Globalization.CultureInfo("pt-BR"))
+                    VALOR_VEND_LAN.Text = VALOR_VEND_LAN.Text + VEND_ESCRAV_FINAL
                 End If
             Next
         Else
@@ -174,15 +164,15 @@ Public Class Form1
 
         ' Reached on success and on error alike. Create truncates, so each run replaces both
         ' totals.
-        Dim fs_c_X As System.IO.FileStream = New System.IO.FileStream("MODLE_14.DLL", System.IO.FileMode.Create)
-        Dim sw_X As System.IO.StreamWriter = New System.IO.StreamWriter(fs_c_X)
-        sw_X.WriteLine(VALOR_COMP_LAN.Text)
-        sw_X.Close()
+        Dim fs_comp As System.IO.FileStream = New System.IO.FileStream("MODLE_14.DLL", System.IO.FileMode.Create)
+        Dim sw_comp As System.IO.StreamWriter = New System.IO.StreamWriter(fs_comp)
+        sw_comp.WriteLine(VALOR_COMP_LAN.Text)
+        sw_comp.Close()
 
-        Dim fs_c_XX As System.IO.FileStream = New System.IO.FileStream("MODLE_15.DLL", System.IO.FileMode.Create)
-        Dim sw_XX As System.IO.StreamWriter = New System.IO.StreamWriter(fs_c_XX)
-        sw_XX.WriteLine(VALOR_VEND_LAN.Text)
-        sw_XX.Close()
+        Dim fs_vend As System.IO.FileStream = New System.IO.FileStream("MODLE_15.DLL", System.IO.FileMode.Create)
+        Dim sw_vend As System.IO.StreamWriter = New System.IO.StreamWriter(fs_vend)
+        sw_vend.WriteLine(VALOR_VEND_LAN.Text)
+        sw_vend.Close()
 
         End
 

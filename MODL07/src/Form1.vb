@@ -1,27 +1,27 @@
 Public Class Form1
 
-    Dim AZUM As Long
-    Dim CHUAN As Long
+    Dim CONT_TICK As Long
+    Dim CONT_SALVA As Long
 
     'CARREGA SEU ARQUIVO COM OS NOMES DOS SERVIDORES COM PROCESSOS CRIADOS
     Private Sub LER_SERVES()
         On Error GoTo 10
         LISTAR_SERV_CLONER.Items.Clear()
         If System.IO.File.Exists("MODLE_04.DLL") Then
-            Dim Vaz As Long
-            Dim Vaz_Nome As String
+            Dim Cont_Linha As Long
+            Dim Nome_Serv As String
             Dim arquivoTXT As New System.IO.FileStream("MODLE_04.DLL", IO.FileMode.Open)
             Dim LerArquivoTxt As IO.StreamReader = New System.IO.StreamReader(arquivoTXT)
-            Vaz = 1
+            Cont_Linha = 1
             Do
-                Vaz_Nome = ""
-                Vaz_Nome = UCase(LerArquivoTxt.ReadLine)
-                If Vaz_Nome <> "" And Vaz_Nome <> " " And Vaz_Nome <> "  " Then
-                    LISTAR_SERV_CLONER.Items.Add(Vaz_Nome)
+                Nome_Serv = ""
+                Nome_Serv = UCase(LerArquivoTxt.ReadLine)
+                If Nome_Serv <> "" And Nome_Serv <> " " And Nome_Serv <> "  " Then
+                    LISTAR_SERV_CLONER.Items.Add(Nome_Serv)
                 End If
-                Vaz_Nome = ""
-                Vaz = Vaz + 1
-            Loop While Vaz <= 100
+                Nome_Serv = ""
+                Cont_Linha = Cont_Linha + 1
+            Loop While Cont_Linha <= 100
             LerArquivoTxt.Close()
         End If
 10:
@@ -71,8 +71,8 @@ Public Class Form1
         LER_SYMBOL()
         ' Must follow LER_SYMBOL, which sets the symbol this file name uses.
         LER_RETRAIR()
-        AZUM = 0
-        CHUAN = 0
+        CONT_TICK = 0
+        CONT_SALVA = 0
         ' Any missing input ends the process before Timer1 starts, so nothing is written.
         If LISTAR_SERV_CLONER.Items.Count = 0 Then End
         If MOEDA_CORRENT.Text = "" Then End
@@ -84,13 +84,10 @@ Public Class Form1
 Private Sub SALVA2()
         ' A folder whose file cannot be written is passed over and the loop goes on to the next.
         On Error Resume Next
-        Dim Cont As Long
         Dim Arquivo1 As System.IO.FileStream
         Dim Escrever1 As IO.StreamWriter
         Dim Ext1 As Long
-        Dim Fazer As Long
         For Ext1 = 0 To LISTAR_SERV_CLONER.Items.Count - 1 Step 1
-            Fazer = 0
             ' Server, symbol and extension join with no separator, e.g. "SRV1" and "BTC" give
             ' "SRV1BTC.MODLE_11D"; an existing file is overwritten.
             Arquivo1 = New System.IO.FileStream(LISTAR_SERV_CLONER.Items.Item(Ext1) & MOEDA_CORRENT.Text & ".MODLE_11D", IO.FileMode.Create)
@@ -98,18 +95,18 @@ Private Sub SALVA2()
             Escrever1.WriteLine(Valor_comp_up.Text)
             Escrever1.Close()
         Next
-        CHUAN = CHUAN + 1
+        CONT_SALVA = CONT_SALVA + 1
 10:
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         On Error GoTo 10
-        AZUM = AZUM + 1
-        If AZUM = 1 Then
+        CONT_TICK = CONT_TICK + 1
+        If CONT_TICK = 1 Then
             Call SALVA2()
         End If
         ' At 500 ms, tick 1 writes the files and tick 3 ends the process, about 1.5 seconds in.
-        If AZUM > 2 Then
+        If CONT_TICK > 2 Then
             End
         End If
         GoTo 20
@@ -118,12 +115,12 @@ Private Sub SALVA2()
     End Sub
 
     ''' <summary>
-    ''' Ends the process once SALVA2 has gone through every folder; CHUAN rises when the loop
-    ''' finishes.
+    ''' Ends the process once SALVA2 has gone through every folder; CONT_SALVA rises when the
+    ''' loop finishes.
     ''' </summary>
     Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
         On Error GoTo 10
-        If CHUAN >= 1 Then
+        If CONT_SALVA >= 1 Then
             End
         End If
         Exit Sub
