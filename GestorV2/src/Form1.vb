@@ -5,11 +5,6 @@ Imports System.Threading
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' InitializeComponent must run before anything uses a control field. Until it runs, every
-    ''' WithEvents field below is Nothing and any access throws NullReferenceException.
-    ''' DebuggerNonUserCode makes the debugger step over this constructor when Just My Code is on.
-    ''' </summary>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Public Sub New()
         InitializeComponent()
@@ -18,19 +13,11 @@ Partial Public Class Form1
     'Descartar substituições de formulário para limpar a lista de componentes.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        ' The Finally makes sure the base Form still releases its window handle and child
-        ' controls, even if disposing the component container throws.
         Try
-            ' Managed components are released only on an explicit Dispose (disposing = True),
-            ' because during finalization they may already have been collected. components stays
-            ' Nothing when no non-visual component was registered with it, so the check prevents a
-            ' NullReferenceException.
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
         Finally
-            ' Passing the same disposing flag through stops the base class from touching managed
-            ' objects when it is called from the finalizer.
             MyBase.Dispose(disposing)
         End Try
     End Sub
@@ -38,10 +25,6 @@ Partial Public Class Form1
     'Exigido pelo Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    ''' <summary>
-    ''' WithEvents lets Handles clauses bind to these controls. Assigning a new instance to one of
-    ''' these fields moves its handlers to the new object and detaches them from the old one.
-    ''' </summary>
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents p1a As System.Windows.Forms.Panel
     Friend WithEvents Painel_spredy As System.Windows.Forms.Panel
@@ -159,25 +142,12 @@ Partial Public Class Form1
     Friend WithEvents REG1_VEND As System.Windows.Forms.TextBox
     Friend WithEvents RSK_REC_TYU As System.Windows.Forms.TextBox
 
-    ''' <summary>
-    ''' Class-level Dim fields are Private to Form1 and start at zero. Nothing resets them
-    ''' automatically, so any counter here keeps its value across timer ticks for the life of the
-    ''' form.
-    ''' </summary>
     Dim liberado As Long
     Dim largura_tela As Long
     Dim altura_tela As Long
     Dim sair_sys As Long
     Dim Spreads_reajust As Integer
-    ''' <summary>
-    ''' String fields start as Nothing. Calling a method such as Length or Trim on one before it is
-    ''' assigned throws NullReferenceException.
-    ''' </summary>
     Dim spredy_ja As String
-    ''' <summary>
-    ''' Double fields start at 0.0. Dividing by one before it is assigned produces Infinity or NaN
-    ''' rather than an exception, and the bad value then spreads silently through later arithmetic.
-    ''' </summary>
     Dim spready As Double
     Dim riscol As Double
     Dim ciclop As Long
@@ -204,11 +174,6 @@ Partial Public Class Form1
     Dim codigo_moeda As String
     Dim cont_inicio As Long
     Dim sts_led_sprid As Long
-    ''' <summary>
-    ''' Integer is 32-bit while most counters here are Long (64-bit). Copying a Long above
-    ''' 2,147,483,647 into an Integer throws OverflowException unless integer overflow checks are
-    ''' turned off for the project.
-    ''' </summary>
     Dim society As Integer
     Dim erro_cc As Long
     Dim louli As Long
@@ -219,10 +184,6 @@ Partial Public Class Form1
     Dim cont_off_tela As Long
     Dim MUAIK As Long
 
-    ''' <summary>
-    ''' JUJUK is also a 32-bit Integer, so the same overflow rule applies when it is mixed with the
-    ''' Long fields.
-    ''' </summary>
     Dim JUJUK As Integer
     Dim ASTY As String
     Dim ASTY2 As String
